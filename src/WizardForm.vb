@@ -1,0 +1,6 @@
+''' <summary>
+''' All layout comes from the designer partial class; no behavior is defined here.
+''' </summary>
+Public Class WizardForm
+
+End Class

@@ -1,5 +1,4 @@
 Imports System.Threading
-Imports System.Threading.ThreadStart
 Imports System.IO.Ports
 
 ''' <summary>

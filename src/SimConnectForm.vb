@@ -1,6 +1,6 @@
 ''' <summary>
 ''' All layout comes from the designer partial class; no behavior is defined here.
 ''' </summary>
-Public Class WizardForm
+Public Class SimConnectForm
 
 End Class

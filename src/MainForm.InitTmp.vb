@@ -1,0 +1,4 @@
+Partial Class MainForm
+    Private Sub InitializeComponent()
+    End Sub
+End Class

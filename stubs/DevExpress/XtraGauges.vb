@@ -205,7 +205,7 @@ Namespace DevExpress.XtraGauges.Win.Gauges.Digital
                 Format.Alignment = StringAlignment.Far
                 Format.LineAlignment = StringAlignment.Center
                 Using TextBrush As New SolidBrush(ForeColor)
-                    g.DrawString(mText, TextFont, TextBrush, Box, Format)
+                    g.DrawString(mText, TextFont, TextBrush, New RectangleF(Box.X, Box.Y, Box.Width - Size / 3, Box.Height), Format)
                 End Using
             End Using
         End Sub

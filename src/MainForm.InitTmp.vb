@@ -1,4 +1,0 @@
-Partial Class MainForm
-    Private Sub InitializeComponent()
-    End Sub
-End Class

@@ -1,0 +1,56 @@
+Imports System.Threading
+
+''' <summary>
+''' Starts the program's main window the way the program does (its default instance, in its own
+''' message loop on its own thread) and runs test steps on that thread.
+''' </summary>
+Friend Module TestProgram
+
+    Private Window As mDACS.MainForm
+
+    Function MainWindow() As mDACS.MainForm
+        If Window Is Nothing Then
+            Dim Ready As New ManualResetEvent(False)
+            Dim UiThread As New Thread(
+                Sub()
+                    mDACS.My.Settings.PortName = ""
+                    Window = mDACS.My.MyProject.Forms.MainForm
+                    AddHandler Window.Shown, Sub() Ready.Set()
+                    Application.Run(Window)
+                End Sub)
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.IsBackground = True
+            UiThread.Start()
+            Ready.WaitOne()
+        End If
+        Return Window
+    End Function
+
+    Sub Ui(action As Action)
+        MainWindow().Invoke(action)
+    End Sub
+
+    Function Ui(Of T)(action As Func(Of T)) As T
+        Return CType(MainWindow().Invoke(action), T)
+    End Function
+
+    ''' <summary>Runs action on the window's thread, answers each modal dialog it opens with OK and returns their messages.</summary>
+    Function Answering(action As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim Messages As New List(Of String)
+        Dim Running As IAsyncResult = MainWindow().BeginInvoke(action)
+        While Not Running.IsCompleted
+            Thread.Sleep(100)
+            Ui(Sub()
+                   For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+                       If Dialog Is Window OrElse Not Dialog.Modal Then Continue For
+                       Dim Message = Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                       Messages.Add(Dialog.Text & ": " & If(Message Is Nothing, "", CStr(Message.GetValue(Dialog))))
+                       Dialog.DialogResult = answer
+                   Next
+               End Sub)
+        End While
+        MainWindow().EndInvoke(Running)
+        Return Messages
+    End Function
+
+End Module

@@ -34,6 +34,18 @@ Friend Module TestProgram
         Return CType(MainWindow().Invoke(action), T)
     End Function
 
+    ''' <summary>A user's click on a control (a check box toggles first).</summary>
+    Sub Click(target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The items of a flight in the altimeter stand-in's sample data (first word of each line).</summary>
+    Function SampleFlight(name As String) As List(Of Short)
+        Dim Path As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "Altimeter", "data", name)
+        Return IO.File.ReadAllLines(Path).Where(Function(Line) Line.Trim() <> "" AndAlso Not Line.StartsWith("#")).
+            Select(Function(Line) CShort(Line.Split()(0))).ToList()
+    End Function
+
     ''' <summary>Runs action on the window's thread, answers each modal dialog it opens with OK and returns their messages.</summary>
     Function Answering(action As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
         Dim Messages As New List(Of String)

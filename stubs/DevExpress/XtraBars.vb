@@ -1,7 +1,5 @@
 ' Stand-in for the DevExpress XtraBars status bar, which no registry here serves: a BarManager whose
 ' bottom BarDockControl shows each item added to its status bar (Glyph and Caption) in order.
-Imports System.Drawing
-Imports System.Windows.Forms
 Imports DevExpress.XtraEditors.Controls
 
 Namespace DevExpress.XtraBars

@@ -3,9 +3,7 @@
 ' secondary ones), each series as a line, moving-average indicators and constant lines, maps mouse
 ' points back to X values, zooms with Ctrl+Plus / Ctrl+Minus and shows a print preview.
 ' Only the members the program uses.
-Imports System.Drawing
 Imports System.Drawing.Printing
-Imports System.Windows.Forms
 
 Namespace DevExpress.XtraCharts
 

@@ -1,6 +1,5 @@
 ' Stand-in for the DevExpress XtraEditors controls (SimpleButton, TrackBarControl), which no registry
 ' here serves. Built on System.Windows.Forms; only the members the program uses.
-Imports System.Windows.Forms
 
 Namespace DevExpress.XtraEditors
 

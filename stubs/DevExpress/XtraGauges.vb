@@ -1,7 +1,5 @@
 ' Stand-in for the DevExpress XtraGauges suite, which no registry here serves: a GaugeControl that
 ' paints its digital gauges' Text and its arc and linear scales' Value. Only the members the program uses.
-Imports System.Drawing
-Imports System.Windows.Forms
 Imports DevExpress.XtraGauges.Core.Base
 Imports DevExpress.XtraGauges.Win.Base
 

@@ -1,8 +1,6 @@
 ' Stand-in for DevExpress XtraPrinting / XtraPrintingLinks, which no registry here serves: a
 ' RichTextBoxLink shows its RichTextBox's text, page by page, in a print preview.
-Imports System.Drawing
 Imports System.Drawing.Printing
-Imports System.Windows.Forms
 
 Namespace DevExpress.XtraPrinting
 

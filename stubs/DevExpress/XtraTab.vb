@@ -1,6 +1,5 @@
 ' Stand-in for the DevExpress XtraTab control, which no registry here serves: a TabControl with
 ' DevExpress's page members and the SelectedPageChanging (before) / SelectedPageChanged (after) events.
-Imports System.Windows.Forms
 
 Namespace DevExpress.XtraTab
 

@@ -70,7 +70,7 @@ Module CommSupport
     End Enum
     Public HostRequest As HostRequestModes
 
-    Public ActiveFlightDataSegment(16) As Integer '0..15 (0 based)
+    Public ActiveFlightDataSegment(15) As Integer '0..15 (0 based)
     Public FlightLogData(15) As Integer
     Public SettingsList As New List(Of Integer)
     Public DataUploadList As New List(Of Short)
@@ -537,7 +537,7 @@ Module CommSupport
             SegmentSelect = SegmentSelect + 1
             ReplyOK = ReceiveSingleHostReplyPacket()
 
-        Loop Until (ReplyOK = False) Or (SegmentSelect = 15)
+        Loop Until (ReplyOK = False) Or (SegmentSelect = 16)
 
         If (ReplyOK = False) Then
             HostReplyFailDialog()

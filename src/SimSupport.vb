@@ -219,9 +219,10 @@ Module SimSupport
 
         End While
 
-        'continue at a constant descent rate until the elevation
-        'data list is the same length as the velocity data list
-        While SimDataVelocityList.Count < SimDataElevationList.Count
+        'continue at a constant descent rate until the velocity
+        'data list is one short of the elevation data list, whose
+        'final ground value is already added
+        While SimDataVelocityList.Count < SimDataElevationList.Count - 1
 
             'initialize the new data table row
             newRow = newTable.NewRow
@@ -230,7 +231,7 @@ Module SimSupport
             Sim_Time += ITER
             newRow("Argument") = Sim_Time
             ' Holds the descent rate constant. This loop adds nothing if the velocity list is
-            ' already as long as the elevation list.
+            ' already that long.
             Sim_Velocity = -(My.Forms.MainForm.DescentTrackBar.Value)
             newRow("Value") = Sim_Velocity
 
@@ -371,6 +372,8 @@ Module SimSupport
     ''' </summary>
     Public Function CalcSimData(Launched As Boolean) As Integer
         Dim Elevation As Single
+        ' Called on the comm monitor thread, where My.Forms would give a second, unshown MainForm.
+        Dim Main As MainForm = Application.OpenForms.OfType(Of MainForm)().First()
 
         'check to see if a launch has been initiated
         If Launched = True Then
@@ -378,7 +381,7 @@ Module SimSupport
             'launch has been initiated
 
             'get the elevation
-            Elevation = (SimDataElevationList(CInt(SimDataIndex)) + My.Forms.MainForm.ElevationTrackBar.Value)
+            Elevation = (SimDataElevationList(CInt(SimDataIndex)) + Main.ElevationTrackBar.Value)
 
             'check index
             If SimDataIndex < (SimDataElevationList.Count - 1) Then
@@ -389,7 +392,7 @@ Module SimSupport
             Else
 
                 'condition easing to rest
-                Elevation = My.Forms.MainForm.ElevationTrackBar.Value
+                Elevation = Main.ElevationTrackBar.Value
                 ' Reading the last sample ends the simulated flight. The link status and comm mode
                 ' are reset, and the index returns to 0 so the next launch replays from the start.
                 mDACS.CommSupport.ConnectStatus = mDACS.CommSupport.ConnectStatii.None
@@ -401,7 +404,7 @@ Module SimSupport
         Else
 
             'not yet launched
-            Elevation = My.Forms.MainForm.ElevationTrackBar.Value
+            Elevation = Main.ElevationTrackBar.Value
             SimDataIndex = 0
 
         End If

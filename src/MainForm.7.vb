@@ -121,7 +121,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub SmoothButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SMAButton.Click
+    Private Sub SmoothButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SMAButton.Click, TMAButton.Click
 
         ' Both flags are read so the stored pair always matches the current button states.
         My.Settings.SMA = SMAButton.Checked

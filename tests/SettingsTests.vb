@@ -34,6 +34,7 @@ Public Class SettingsTests
         Form.OCSComboBox.SelectedIndex = 5 : Form.EventComboBox.SelectedIndex = 2 : Form.OCVAdjust.Value = 3
         Form.ATIAdjust.Value = 2.5D : Form.CompComboBox.SelectedIndex = 2 : Form.ACVAdjust.Value = 5
         Form.Launch05Button.Checked = True : Form.TimestampBox.Checked = True : Form.AltBox.Checked = True
+        Form.VelBox.Checked = False : Form.TempBox.Checked = False : Form.EventBox.Checked = False
     End Sub
 
     <Fact>

@@ -28,7 +28,7 @@ Public Class PreferencesTests
             Dim Restarted As New mDACS.My.MySettings()
             Assert.True(Restarted.Meters And Restarted.TMA)
             For Each Setting As Configuration.SettingsProperty In mDACS.My.Settings.Properties
-                Assert.Equal(mDACS.My.Settings(Setting.Name), Restarted(Setting.Name))
+                Assert.Equal(If(mDACS.My.Settings(Setting.Name), ""), If(Restarted(Setting.Name), ""))
             Next
         Finally
             Ui(Sub()

@@ -99,8 +99,8 @@ Namespace DevExpress.XtraBars
     Public Class BarManager
         Inherits System.ComponentModel.Component
 
-        Public ReadOnly Property Bars As New BarCollection(Me)
-        Public ReadOnly Property DockControls As New DockControlCollection(Me)
+        Public ReadOnly Property Bars As New DevExpress.Utils.OwnedCollection(Of Bar)(AddressOf Adopt)
+        Public ReadOnly Property DockControls As New DevExpress.Utils.OwnedCollection(Of BarDockControl)(AddressOf Adopt)
         Public Property Form As Control
         Public Property MaxItemId As Integer
 
@@ -144,41 +144,15 @@ Namespace DevExpress.XtraBars
             Next
         End Sub
 
-        Public Class BarCollection
-            Inherits System.Collections.ObjectModel.Collection(Of Bar)
-            Private ReadOnly Manager As BarManager
+        Private Sub Adopt(item As Bar)
+            item.Manager = Me
+            InvalidateDocks()
+        End Sub
 
-            Friend Sub New(manager As BarManager)
-                Me.Manager = manager
-            End Sub
-
-            Protected Overrides Sub InsertItem(index As Integer, item As Bar)
-                item.Manager = Manager
-                MyBase.InsertItem(index, item)
-                Manager.InvalidateDocks()
-            End Sub
-
-            Public Sub AddRange(items As Bar())
-                For Each Item As Bar In items
-                    Add(Item)
-                Next
-            End Sub
-        End Class
-
-        Public Class DockControlCollection
-            Inherits System.Collections.ObjectModel.Collection(Of BarDockControl)
-            Private ReadOnly Manager As BarManager
-
-            Friend Sub New(manager As BarManager)
-                Me.Manager = manager
-            End Sub
-
-            Protected Overrides Sub InsertItem(index As Integer, item As BarDockControl)
-                item.Manager = Manager
-                MyBase.InsertItem(index, item)
-                Manager.InvalidateDocks()
-            End Sub
-        End Class
+        Private Sub Adopt(item As BarDockControl)
+            item.Manager = Me
+            InvalidateDocks()
+        End Sub
     End Class
 
 End Namespace

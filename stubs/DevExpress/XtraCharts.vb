@@ -40,11 +40,10 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Public Class ChartList(Of T)
-        Inherits System.Collections.ObjectModel.Collection(Of T)
+        Inherits DevExpress.Utils.OwnedCollection(Of T)
 
-        Protected Overrides Sub InsertItem(index As Integer, item As T)
-            MyBase.InsertItem(index, item)
-            ChartElement.Changed()
+        Public Sub New()
+            MyBase.New(Sub(Item) ChartElement.Changed())
         End Sub
 
         Protected Overrides Sub RemoveItem(index As Integer)
@@ -55,12 +54,6 @@ Namespace DevExpress.XtraCharts
         Protected Overrides Sub ClearItems()
             MyBase.ClearItems()
             ChartElement.Changed()
-        End Sub
-
-        Public Sub AddRange(items As T())
-            For Each Item As T In items
-                Add(Item)
-            Next
         End Sub
     End Class
 
@@ -774,12 +767,7 @@ Namespace DevExpress.XtraCharts
                         DrawChart(e.Graphics, New Rectangle(0, 0, Width, Height))
                         e.Graphics.Restore(State)
                     End Sub
-                Using Preview As New PrintPreviewDialog()
-                    Preview.Document = Document
-                    Preview.Width = 900
-                    Preview.Height = 700
-                    Preview.ShowDialog()
-                End Using
+                DevExpress.XtraPrinting.PrintPreview.Show(Document, New Size(900, 700))
             End Using
         End Sub
     End Class

@@ -34,27 +34,6 @@ Namespace DevExpress.XtraGauges.Win.Base
         End Sub
     End Class
 
-    Public Class ElementCollection(Of T As GaugeElement)
-        Inherits System.Collections.ObjectModel.Collection(Of T)
-        Private ReadOnly Gauge As GaugeBase
-
-        Friend Sub New(gauge As GaugeBase)
-            Me.Gauge = gauge
-        End Sub
-
-        Protected Overrides Sub InsertItem(index As Integer, item As T)
-            item.Gauge = Gauge
-            MyBase.InsertItem(index, item)
-            Gauge.Invalidate()
-        End Sub
-
-        Public Sub AddRange(items As T())
-            For Each Item As T In items
-                Add(Item)
-            Next
-        End Sub
-    End Class
-
     Public MustInherit Class GaugeBase
         Inherits System.ComponentModel.Component
         Implements DevExpress.XtraGauges.Base.IGauge
@@ -65,6 +44,11 @@ Namespace DevExpress.XtraGauges.Win.Base
 
         Friend Sub Invalidate()
             If Control IsNot Nothing Then Control.Invalidate()
+        End Sub
+
+        Protected Sub Adopt(element As GaugeElement)
+            element.Gauge = Me
+            Invalidate()
         End Sub
 
         Public MustOverride Sub Paint(g As Graphics) Implements DevExpress.XtraGauges.Base.IGauge.Paint
@@ -130,7 +114,7 @@ Namespace DevExpress.XtraGauges.Win
     Public Class GaugeControl
         Inherits Control
 
-        Public ReadOnly Property Gauges As New GaugeCollection(Me)
+        Public ReadOnly Property Gauges As New DevExpress.Utils.OwnedCollection(Of GaugeBase)(AddressOf Adopt)
 
         Public Sub New()
             DoubleBuffered = True
@@ -144,27 +128,11 @@ Namespace DevExpress.XtraGauges.Win
             Next
         End Sub
 
-        Public Class GaugeCollection
-            Inherits System.Collections.ObjectModel.Collection(Of GaugeBase)
-            Private ReadOnly Owner As GaugeControl
-
-            Friend Sub New(owner As GaugeControl)
-                Me.Owner = owner
-            End Sub
-
-            Protected Overrides Sub InsertItem(index As Integer, item As GaugeBase)
-                item.Control = Owner
-                If item.Bounds.IsEmpty Then item.Bounds = New Rectangle(Point.Empty, Owner.Size)
-                MyBase.InsertItem(index, item)
-                Owner.Invalidate()
-            End Sub
-
-            Public Sub AddRange(items As DevExpress.XtraGauges.Base.IGauge())
-                For Each Item As GaugeBase In items
-                    Add(Item)
-                Next
-            End Sub
-        End Class
+        Private Sub Adopt(gauge As GaugeBase)
+            gauge.Control = Me
+            If gauge.Bounds.IsEmpty Then gauge.Bounds = New Rectangle(Point.Empty, Size)
+            Invalidate()
+        End Sub
     End Class
 
 End Namespace
@@ -180,7 +148,7 @@ Namespace DevExpress.XtraGauges.Win.Gauges.Digital
         Inherits GaugeBase
 
         Private mText As String = ""
-        Public ReadOnly Property BackgroundLayers As New ElementCollection(Of DigitalBackgroundLayerComponent)(Me)
+        Public ReadOnly Property BackgroundLayers As New DevExpress.Utils.OwnedCollection(Of DigitalBackgroundLayerComponent)(AddressOf Adopt)
         Public Property DigitCount As Integer = 6
         Public Property ForeColor As Color = Color.LimeGreen
 
@@ -237,10 +205,10 @@ Namespace DevExpress.XtraGauges.Win.Gauges.Circular
     Public Class CircularGauge
         Inherits GaugeBase
 
-        Public ReadOnly Property BackgroundLayers As New ElementCollection(Of ArcScaleBackgroundLayerComponent)(Me)
-        Public ReadOnly Property Scales As New ElementCollection(Of ArcScaleComponent)(Me)
-        Public ReadOnly Property Needles As New ElementCollection(Of ArcScaleNeedleComponent)(Me)
-        Public ReadOnly Property SpindleCaps As New ElementCollection(Of ArcScaleSpindleCapComponent)(Me)
+        Public ReadOnly Property BackgroundLayers As New DevExpress.Utils.OwnedCollection(Of ArcScaleBackgroundLayerComponent)(AddressOf Adopt)
+        Public ReadOnly Property Scales As New DevExpress.Utils.OwnedCollection(Of ArcScaleComponent)(AddressOf Adopt)
+        Public ReadOnly Property Needles As New DevExpress.Utils.OwnedCollection(Of ArcScaleNeedleComponent)(AddressOf Adopt)
+        Public ReadOnly Property SpindleCaps As New DevExpress.Utils.OwnedCollection(Of ArcScaleSpindleCapComponent)(AddressOf Adopt)
 
         Public Overrides Sub Paint(g As Graphics)
             Dim Scale As ArcScaleComponent = If(Scales.Count > 0, Scales(0), If(BackgroundLayers.Count > 0, BackgroundLayers(0).ArcScale, Nothing))
@@ -294,9 +262,9 @@ Namespace DevExpress.XtraGauges.Win.Gauges.Linear
     Public Class LinearGauge
         Inherits GaugeBase
 
-        Public ReadOnly Property BackgroundLayers As New ElementCollection(Of LinearScaleBackgroundLayerComponent)(Me)
-        Public ReadOnly Property Scales As New ElementCollection(Of LinearScaleComponent)(Me)
-        Public ReadOnly Property Levels As New ElementCollection(Of LinearScaleLevelComponent)(Me)
+        Public ReadOnly Property BackgroundLayers As New DevExpress.Utils.OwnedCollection(Of LinearScaleBackgroundLayerComponent)(AddressOf Adopt)
+        Public ReadOnly Property Scales As New DevExpress.Utils.OwnedCollection(Of LinearScaleComponent)(AddressOf Adopt)
+        Public ReadOnly Property Levels As New DevExpress.Utils.OwnedCollection(Of LinearScaleLevelComponent)(AddressOf Adopt)
 
         Public Overrides Sub Paint(g As Graphics)
             Dim Scale As LinearScaleComponent = If(Scales.Count > 0, Scales(0), If(BackgroundLayers.Count > 0, BackgroundLayers(0).LinearScale, Nothing))

@@ -17,6 +17,19 @@ Namespace DevExpress.XtraPrinting
         End Sub
     End Class
 
+    Friend Module PrintPreview
+
+        ''' <summary>Shows document, page by page, in a print preview window of the given size.</summary>
+        Friend Sub Show(document As PrintDocument, size As Size)
+            Using Preview As New PrintPreviewDialog()
+                Preview.Document = document
+                Preview.Size = size
+                Preview.ShowDialog()
+            End Using
+        End Sub
+
+    End Module
+
 End Namespace
 
 Namespace DevExpress.XtraPrintingLinks
@@ -42,12 +55,7 @@ Namespace DevExpress.XtraPrintingLinks
                         End While
                         e.HasMorePages = LineIndex < Lines.Length
                     End Sub
-                Using Preview As New PrintPreviewDialog()
-                    Preview.Document = Document
-                    Preview.Width = 800
-                    Preview.Height = 900
-                    Preview.ShowDialog()
-                End Using
+                DevExpress.XtraPrinting.PrintPreview.Show(Document, New Size(800, 900))
             End Using
         End Sub
     End Class

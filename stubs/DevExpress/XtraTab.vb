@@ -7,8 +7,8 @@ Namespace DevExpress.XtraTab
         Inherits TabPage
     End Class
 
-    Public Class TabPageChangingEventArgs
-        Inherits System.ComponentModel.CancelEventArgs
+    Public Class TabPageChangedEventArgs
+        Inherits EventArgs
 
         Public ReadOnly Property PrevPage As XtraTabPage
         Public ReadOnly Property Page As XtraTabPage
@@ -19,15 +19,14 @@ Namespace DevExpress.XtraTab
         End Sub
     End Class
 
-    Public Class TabPageChangedEventArgs
-        Inherits EventArgs
+    ''' <summary>The same pages before the change, which a handler may cancel.</summary>
+    Public Class TabPageChangingEventArgs
+        Inherits TabPageChangedEventArgs
 
-        Public ReadOnly Property PrevPage As XtraTabPage
-        Public ReadOnly Property Page As XtraTabPage
+        Public Property Cancel As Boolean
 
         Public Sub New(prevPage As XtraTabPage, page As XtraTabPage)
-            Me.PrevPage = prevPage
-            Me.Page = page
+            MyBase.New(prevPage, page)
         End Sub
     End Class
 

@@ -16,6 +16,7 @@ Public Class AltimeterStandIn
         Dim Root = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
         Sample = Path.Combine(Root, "stubs", "Altimeter", "data")
         If Directory.Exists(Data) Then Directory.Delete(Data, True)
+        File.Delete(Data & ".log")
         Directory.CreateDirectory(Data)
         For Each Name In Directory.GetFiles(Sample)
             File.Copy(Name, Path.Combine(Data, Path.GetFileName(Name)))
@@ -24,7 +25,7 @@ Public Class AltimeterStandIn
         Start.EnvironmentVariables("PORT") = Port
         Start.EnvironmentVariables("DEVICE") = "/tmp/alt-test"
         Runner = Process.Start(Start)
-        AltimeterLinkTests.WaitUntil(Function() File.Exists(Data & ".log") AndAlso Log().Contains("ready"), 180)
+        WaitUntil(Function() File.Exists(Data & ".log") AndAlso Log().Contains("ready"), 180)
     End Sub
 
     Public Function Log() As String
@@ -73,14 +74,6 @@ Public Class AltimeterLinkTests
         Altimeter = StandIn
     End Sub
 
-    Friend Shared Sub WaitUntil(Condition As Func(Of Boolean), Optional Seconds As Integer = 20)
-        Dim Deadline = DateTime.Now.AddSeconds(Seconds)
-        Do Until Condition()
-            Assert.True(DateTime.Now < Deadline, "timed out")
-            Thread.Sleep(50)
-        Loop
-    End Sub
-
     Private Function Captions() As String()
         Return Ui(Function() Form.StatusBar.ItemLinks.Select(Function(Item) Item.Caption.Trim()).ToArray())
     End Function
@@ -96,7 +89,8 @@ Public Class AltimeterLinkTests
         End If
         Ui(Sub() Form.XtraTabControl.SelectedTabPageIndex = Page)
         Ui(Sub() ConnectButton.PerformClick())
-        WaitUntil(Function() Captions()(8) = "Connected")
+        ' The status timer disables the connect button in the same pass that enables the page's host buttons.
+        WaitUntil(Function() Captions()(8) = "Connected" AndAlso Not Ui(Function() ConnectButton.Enabled))
     End Sub
 
     Private Sub Disconnect(DisconnectButton As Button)
@@ -203,7 +197,9 @@ Public Class AltimeterLinkTests
         Try
             Ui(Sub() Form.DiagButton3.PerformClick())
             WaitUntil(Function() Ui(Function() mDACS.My.MyProject.Forms.CommErrorForm.Visible))
-            Thread.Sleep(1000)
+            ' The monitor thread runs the request once more and its read times out (2 s) before the port
+            ' is closed under it: wait that out here, or its error would end the next test's connection.
+            Thread.Sleep(3000)
             Assert.Contains("Comm Monitor", Ui(Function() mDACS.My.MyProject.Forms.CommErrorForm.ErrorLabel.Text))
             Assert.Equal(HostRequestModes.Idle, HostRequest)
             Assert.Equal({"N/A", "None", "Inactive"}, Captions().Skip(4).Where(Function(c, i) i Mod 2 = 0).Take(3))

@@ -7,8 +7,7 @@ Public Class PreferencesTests
 
     <Fact>
     Public Sub PreferencesSurviveARestartAndTheGraphReplotsInMetres()
-        Dim Flight = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "flight01.txt")).
-            Where(Function(Line) Not Line.StartsWith("#")).Select(Function(Line) Short.Parse(Line.Split(" "c)(0))).ToList()
+        Dim Flight = SampleFlight("flight01.txt")
         Dim PeakFeet As Double = 0
         Dim Messages = Answering(Sub()
                                      mDACS.CommSupport.DataUploadList = Flight

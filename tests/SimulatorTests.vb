@@ -1,8 +1,13 @@
-Imports System.IO
-Imports System.Threading
 Imports mDACS
 
 Public Class SimulatorTests
+    Implements IClassFixture(Of AltimeterStandIn)
+
+    Private ReadOnly Altimeter As AltimeterStandIn
+
+    Public Sub New(StandIn As AltimeterStandIn)
+        Altimeter = StandIn
+    End Sub
 
     <Fact>
     Public Sub PlotFollowsTrackBarsAndEndsAtGroundWithEqualLists()
@@ -40,49 +45,30 @@ Public Class SimulatorTests
 
     <Fact>
     Public Sub SimulatorConnectReachesSimConnectThenSimActive()
-        Const Port = "/dev/ttyUSB8"
         Dim Form = MainWindow()
-        Dim Log = Path.GetTempFileName()
-        Dim Stub = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/Altimeter/")
-        Dim Start As New ProcessStartInfo("bash", Stub & "run.sh -i -l " & Log & " " & Stub & "data") With {.UseShellExecute = False}
-        Start.EnvironmentVariables("PORT") = Port
-        Start.EnvironmentVariables("DEVICE") = "/tmp/alt-simtest"
-        Dim Altimeter = Process.Start(Start)
         Try
-            WaitFor(Function() File.ReadAllText(Log).Contains("ready"), 120)
             Ui(Sub()
                    Form.XtraTabControl.SelectedTabPage = Form.FlightSimulatorPage
-                   mDACS.My.Settings.PortName = Port
+                   mDACS.My.Settings.PortName = AltimeterStandIn.Port
                    InitializeComm()
                    Form.POSTCheckBox.Checked = True
                End Sub)
-            WaitFor(Function() SimPOST)
+            WaitUntil(Function() SimPOST)
             Ui(Sub() Form.SimButton1.PerformClick())
             Assert.True(Ui(Function() mDACS.My.MyProject.Forms.SimConnectForm.Visible))
             ' The connect form goes once the altimeter has asked for a sample.
-            WaitFor(Function() ConnectStatus = ConnectStatii.SimConnect AndAlso Ui(Function() Not mDACS.My.MyProject.Forms.SimConnectForm.Visible))
-            Assert.Contains("& simulator connect with POST", File.ReadAllText(Log))
-            WaitFor(Function() Ui(Function() Form.SimButton2.Enabled))
+            WaitUntil(Function() ConnectStatus = ConnectStatii.SimConnect AndAlso Ui(Function() Not mDACS.My.MyProject.Forms.SimConnectForm.Visible))
+            Assert.Contains("& simulator connect with POST", Altimeter.Log())
+            WaitUntil(Function() Ui(Function() Form.SimButton2.Enabled))
             Ui(Sub() Form.SimButton2.PerformClick())
             Assert.Equal(ConnectStatii.SimActive, ConnectStatus)
-            WaitFor(Function() SimDataIndex > 10 AndAlso Ui(Function() Form.DigitalGauge1.Text <> "0.00"))
+            WaitUntil(Function() SimDataIndex > 10 AndAlso Ui(Function() Form.DigitalGauge1.Text <> "0.00"))
             Ui(Sub() Form.SimButton3.PerformClick())
             Assert.Equal(ConnectStatii.None, ConnectStatus)
-            WaitFor(Function() File.ReadAllText(Log).Contains("simulation ended"))
+            WaitUntil(Function() Altimeter.Log().Contains("simulation ended"))
         Finally
             Ui(AddressOf DeactivateComm)
-            Process.Start("kill", CStr(Altimeter.Id)).WaitForExit()
-            Altimeter.WaitForExit(5000)
-            File.Delete(Log)
         End Try
-    End Sub
-
-    Private Shared Sub WaitFor(Condition As Func(Of Boolean), Optional Seconds As Integer = 20)
-        Dim Limit = DateTime.Now.AddSeconds(Seconds)
-        While Not Condition()
-            Assert.True(DateTime.Now < Limit, "timed out")
-            Thread.Sleep(50)
-        End While
     End Sub
 
 End Class

@@ -34,6 +34,15 @@ Friend Module TestProgram
         Return CType(MainWindow().Invoke(action), T)
     End Function
 
+    ''' <summary>Waits until condition holds, failing after the given seconds.</summary>
+    Sub WaitUntil(condition As Func(Of Boolean), Optional seconds As Integer = 20)
+        Dim Deadline = DateTime.Now.AddSeconds(seconds)
+        Do Until condition()
+            Assert.True(DateTime.Now < Deadline, "timed out")
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
     ''' <summary>A user's click on a control (a check box toggles first).</summary>
     Sub Click(target As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})

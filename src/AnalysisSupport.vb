@@ -593,6 +593,7 @@ Module AnalysisSupport
         'Add each of these lines only if they need to be displayed
         If tDROGUE > 0.0 Then
             CType(MainForm.ChartControl2.Diagram, DevExpress.XtraCharts.SwiftPlotDiagram).AxisX.ConstantLines.Add(MainForm.DrogueLine)
+            MainForm.DrogueLine.Visible = True
             MainForm.DrogueLine.AxisValue = tDROGUE
             MainForm.DrogueLine.Color = Color.DarkBlue
             MainForm.DrogueLine.Title.Alignment = DevExpress.XtraCharts.ConstantLineTitleAlignment.Far
@@ -601,6 +602,7 @@ Module AnalysisSupport
 
         If tMAIN > 0.0 Then
             CType(MainForm.ChartControl2.Diagram, DevExpress.XtraCharts.SwiftPlotDiagram).AxisX.ConstantLines.Add(MainForm.MainLine)
+            MainForm.MainLine.Visible = True
             MainForm.MainLine.AxisValue = tMAIN
             MainForm.MainLine.Color = Color.DarkRed
             MainForm.MainLine.Title.Alignment = DevExpress.XtraCharts.ConstantLineTitleAlignment.Far
@@ -609,6 +611,7 @@ Module AnalysisSupport
 
         If tAUX > 0.0 Then
             CType(MainForm.ChartControl2.Diagram, DevExpress.XtraCharts.SwiftPlotDiagram).AxisX.ConstantLines.Add(MainForm.AuxLine)
+            MainForm.AuxLine.Visible = True
             MainForm.AuxLine.AxisValue = tAUX
             MainForm.AuxLine.Color = Color.DarkOrange
             MainForm.AuxLine.Title.Alignment = DevExpress.XtraCharts.ConstantLineTitleAlignment.Far

@@ -106,8 +106,9 @@ Partial Public Class MainForm
                     LineItem &= "," & Format(FlightMillibarList(PointX), "0.00").ToString
                     If VelCheckBox.Checked Then LineItem &= "," & ChartControl2.Series("Velocity").Points(PointX).Values(0).ToString
                     If TempCheckBox.Checked Then
+                        LineItem &= ","
                         Try
-                            LineItem &= "," & ChartControl2.Series("Temperature").Points(CInt(PointX / 20)).Values(0).ToString
+                            LineItem &= ChartControl2.Series("Temperature").Points(CInt(Int(PointX / 20))).Values(0).ToString
                         Catch
                         End Try
                     End If
@@ -123,8 +124,9 @@ Partial Public Class MainForm
                         End If
                     End If
                     If VoltCheckBox.Checked Then
+                        LineItem &= ","
                         Try
-                            LineItem &= "," & ChartControl2.Series("Voltage").Points(CInt(PointX / 20)).Values(0).ToString
+                            LineItem &= ChartControl2.Series("Voltage").Points(CInt(Int(PointX / 20))).Values(0).ToString
                         Catch
                         End Try
                     End If

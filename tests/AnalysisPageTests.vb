@@ -70,6 +70,10 @@ Public Class AnalysisPageTests
                Assert.Equal(4, Form.ChartControl2.Series.Count)
                Assert.Equal(3, Diagram.SecondaryAxesY.Count)
                Assert.True(Form.DrogueLine.Visible)
+               ' A replot checks Events again and shows the markers that the box hid.
+               Click(Form.EventCheckBox)
+               Click(Form.RePlotButton)
+               Assert.True(Form.DrogueLine.Visible)
            End Sub)
     End Sub
 

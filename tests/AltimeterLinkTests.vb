@@ -167,6 +167,8 @@ Public Class AltimeterLinkTests
         Connect(3, Form.SettingsButton1)
         Assert.Contains(Answering(Sub() Form.SettingsButton2.PerformClick()), Function(m) m.EndsWith("Settings Read from RRC3 Successful"))
         Ui(Sub() Form.ArmAdjust.Value = 20)
+        ' The status timer enables Write once settings are loaded.
+        WaitUntil(Function() Ui(Function() Form.SettingsButton3.Enabled))
         Assert.Contains(Answering(Sub() Form.SettingsButton3.PerformClick()), Function(m) m.EndsWith("Settings Write to RRC3 Successful"))
         Assert.Contains("W wrote 16 settings", Altimeter.Log())
         Assert.StartsWith("20 ", File.ReadAllLines(Path.Combine(Altimeter.Data, "settings.txt"))(2))

@@ -80,6 +80,16 @@ Namespace DevExpress.XtraGauges.Win.Base
                 Return Math.Max(0, Math.Min(1, (mValue - MinValue) / (MaxValue - MinValue)))
             End Get
         End Property
+
+        ''' <summary>Where each major tick stands, as a share of the scale from MinValue (0) to MaxValue (1).</summary>
+        Friend Function TickShares() As IEnumerable(Of Single)
+            Dim Last As Integer = Math.Max(MajorTickCount, 2) - 1
+            Return Enumerable.Range(0, Last + 1).Select(Function(Tick) Tick / CSng(Last))
+        End Function
+
+        Friend Function TickText(share As Single) As String
+            Return (MinValue + (MaxValue - MinValue) * share).ToString("0.##")
+        End Function
     End Class
 
 End Namespace
@@ -95,16 +105,6 @@ Namespace DevExpress.XtraGauges.Core.Model
         Inherits GaugeElement
         Public Property LinearScale As Win.Gauges.Linear.LinearScaleComponent
     End Class
-
-End Namespace
-
-Namespace DevExpress.XtraGauges.Core.Drawing
-
-    Friend Module GaugePainting
-        Friend Function TickText(value As Single) As String
-            Return value.ToString("0.##")
-        End Function
-    End Module
 
 End Namespace
 
@@ -224,12 +224,11 @@ Namespace DevExpress.XtraGauges.Win.Gauges.Circular
             Using TickFont As New Font(FontFamily.GenericSansSerif, Math.Max(6, Side / 16.0F), GraphicsUnit.Pixel), Format As New StringFormat()
                 Format.Alignment = StringAlignment.Center
                 Format.LineAlignment = StringAlignment.Center
-                For Tick As Integer = 0 To Math.Max(Scale.MajorTickCount, 2) - 1
-                    Dim Share As Single = Tick / CSng(Math.Max(Scale.MajorTickCount, 2) - 1)
+                For Each Share As Single In Scale.TickShares()
                     Dim Angle As Double = (Scale.StartAngle + Sweep * Share) * Math.PI / 180
                     g.DrawLine(Pens.Black, Center.X + CSng(Math.Cos(Angle)) * Radius, Center.Y + CSng(Math.Sin(Angle)) * Radius,
                                Center.X + CSng(Math.Cos(Angle)) * (Radius - 6), Center.Y + CSng(Math.Sin(Angle)) * (Radius - 6))
-                    g.DrawString(DevExpress.XtraGauges.Core.Drawing.TickText(Scale.MinValue + (Scale.MaxValue - Scale.MinValue) * Share), TickFont, Brushes.Black,
+                    g.DrawString(Scale.TickText(Share), TickFont, Brushes.Black,
                                  Center.X + CSng(Math.Cos(Angle)) * (Radius - 18), Center.Y + CSng(Math.Sin(Angle)) * (Radius - 18), Format)
                 Next
             End Using
@@ -275,11 +274,10 @@ Namespace DevExpress.XtraGauges.Win.Gauges.Linear
             g.FillRectangle(Brushes.Red, Tube.X, Tube.Bottom - Filled, Tube.Width, Filled)
             g.DrawRectangle(Pens.DimGray, Tube)
             Using TickFont As New Font(FontFamily.GenericSansSerif, 9, GraphicsUnit.Pixel)
-                For Tick As Integer = 0 To Math.Max(Scale.MajorTickCount, 2) - 1
-                    Dim Share As Single = Tick / CSng(Math.Max(Scale.MajorTickCount, 2) - 1)
+                For Each Share As Single In Scale.TickShares()
                     Dim Y As Single = Tube.Bottom - Tube.Height * Share
                     g.DrawLine(Pens.Black, Tube.Right, Y, Tube.Right + 5, Y)
-                    g.DrawString(DevExpress.XtraGauges.Core.Drawing.TickText(Scale.MinValue + (Scale.MaxValue - Scale.MinValue) * Share), TickFont, Brushes.Black, Tube.Right + 7, Y - 5)
+                    g.DrawString(Scale.TickText(Share), TickFont, Brushes.Black, Tube.Right + 7, Y - 5)
                 Next
             End Using
         End Sub

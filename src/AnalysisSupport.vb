@@ -636,6 +636,7 @@ Module AnalysisSupport
         ' Checked boxes make GenerateAnalysisGraph add every series on the next load.
         MainForm.EventCheckBox.Checked = True
         MainForm.VelCheckBox.Checked = True
+        MainForm.VelSmoothCheckBox.Enabled = True
         MainForm.VoltCheckBox.Checked = True
         MainForm.TempCheckBox.Checked = True
 

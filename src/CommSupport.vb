@@ -797,11 +797,11 @@ Module CommSupport
             CommPort.Write(TxBuffer, 0, 4)
             If ReceiveSingleHostReplyPacket() = True Then
                 SettingsList.Add(RxBuffer(1) + RxBuffer(2) * 256)
-                ' Setting 13 is signed. Raw values above 999 are read as negative 16-bit values,
+                ' Settings 9, 12 and 13 are signed. Raw values above 999 are read as negative 16-bit values,
                 ' e.g. 65535 gives -1 and 65036 gives -500.
-                If SettingsSelect = 13 Then
-                    If SettingsList(13) > 999 Then
-                        SettingsList(13) -= 65536
+                If SettingsSelect = 9 Or SettingsSelect = 12 Or SettingsSelect = 13 Then
+                    If SettingsList(SettingsSelect) > 999 Then
+                        SettingsList(SettingsSelect) -= 65536
                     End If
                 End If
             Else

@@ -176,6 +176,12 @@ Public Class AltimeterLinkTests
         Ui(Sub() Form.ArmAdjust.Value = 12)
         Answering(Sub() Form.SettingsButton2.PerformClick())
         Assert.Equal(20D, Ui(Function() Form.ArmAdjust.Value))
+
+        ' Defaults leave the event and comparator boxes blank: their -1 goes out as 65535 and comes back as -1.
+        Ui(Sub() Form.SettingsButton8.PerformClick())
+        Assert.Contains(Answering(Sub() Form.SettingsButton3.PerformClick()), Function(m) m.EndsWith("Settings Write to RRC3 Successful"))
+        Assert.Contains(Answering(Sub() Form.SettingsButton2.PerformClick()), Function(m) m.EndsWith("Settings Read from RRC3 Successful"))
+        Assert.Equal({-1, -1}, Ui(Function() {Form.EventComboBox.SelectedIndex, Form.CompComboBox.SelectedIndex}))
         Disconnect(Form.SettingsButton7)
     End Sub
 

@@ -70,10 +70,12 @@ Public Class AnalysisPageTests
                Assert.Equal(4, Form.ChartControl2.Series.Count)
                Assert.Equal(3, Diagram.SecondaryAxesY.Count)
                Assert.True(Form.DrogueLine.Visible)
-               ' A replot checks Events again and shows the markers that the box hid.
+               ' A replot checks Events and Velocity again and shows the markers and Smooth Velocity that they hid.
                Click(Form.EventCheckBox)
+               Click(Form.VelCheckBox)
                Click(Form.RePlotButton)
                Assert.True(Form.DrogueLine.Visible)
+               Assert.True(Form.VelSmoothCheckBox.Enabled)
            End Sub)
     End Sub
 

@@ -20,7 +20,8 @@ Public NotInheritable Class SendKeys
             Case Else : Pressed = Pressed Or CType([Enum].Parse(GetType(Keys), Key, True), Keys)
         End Select
 
-        Dim Target As Control = Form.ActiveForm
+        ' With no window manager Mono leaves Form.ActiveForm Nothing: then start from the open form that holds the focus.
+        Dim Target As Control = If(Form.ActiveForm, Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(Open) Open.ContainsFocus))
         While TypeOf Target Is ContainerControl AndAlso CType(Target, ContainerControl).ActiveControl IsNot Nothing
             Target = CType(Target, ContainerControl).ActiveControl
         End While

@@ -311,15 +311,15 @@ Module AnalysisSupport
         tvGL = VirtualTemp(pGL, My.Settings.LaunchTemp) 'Virtual Temperature at geopotential level
 
         If FlightDrogueIndex = -1 Then
-            ' With no drogue event, the last pressure sample stands in for apogee. This estimate
+            ' With no drogue event, the lowest pressure sample stands in for apogee. This estimate
             ' only feeds dav.
-            ApogeeEstimate = CalcAltitudeAGL(FlightMillibarList.Item(FlightMillibarList.Count - 1), My.Settings.ApogeeTemp)
+            ApogeeEstimate = CalcAltitudeAGL(FlightMillibarList.Min(), My.Settings.ApogeeTemp)
         Else
             ApogeeEstimate = CalcAltitudeAGL(FlightMillibarList.Item(FlightDrogueIndex), My.Settings.ApogeeTemp)
         End If
 
         'Get dav estimate (used by the gradient temperature model)
-        dT = Math.Abs(My.Settings.ApogeeTemp) + Math.Abs(My.Settings.LaunchTemp)
+        dT = My.Settings.LaunchTemp - My.Settings.ApogeeTemp
         ' Degrees per foot of estimated apogee: launch 20, apogee -5 and an estimate of 5000 ft
         ' give 25 / 5000 = 0.005.
         dav = dT / ApogeeEstimate
@@ -555,7 +555,7 @@ Module AnalysisSupport
         MainForm.VelLabel.Text = Math.Round(vPeak).ToString
         ' PadTime is in seconds and shown in minutes: 330 gives 5.50.
         MainForm.PadLabel.Text = Format(PadTime / 60, "0.00").ToString
-        MainForm.AscentLabel.Text = (FlightDrogueIndex / 20.0).ToString
+        MainForm.AscentLabel.Text = If(FlightDrogueIndex > 0, (FlightDrogueIndex / 20.0).ToString, "?")
         MainForm.PUVoltLabel.Text = Format(PowerUpVoltage, "0.00").ToString
         MainForm.LVoltLabel.Text = Format(FlightVoltageList(0), "0.00").ToString
 

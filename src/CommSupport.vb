@@ -113,9 +113,9 @@ Module CommSupport
             CommPort.ReadTimeout = 2000
             CommPort.Open()
 
-            ' DataReceived is raised only once four bytes are buffered, which is the size of one
-            ' reply packet.
-            CommPort.ReceivedBytesThreshold = 4
+            ' DataReceived is raised for each byte, because in a simulation the altimeter asks for
+            ' each sample with a single byte and waits for the reply.
+            CommPort.ReceivedBytesThreshold = 1
 
             ' Drop bytes left in either direction so the first exchange starts clean.
             CommPort.DiscardOutBuffer()
@@ -408,9 +408,10 @@ Module CommSupport
     Public Sub CompleteHostRequest()
 
         ' Completion is signalled whether the request succeeded or not; failure is reported only
-        ' through CommThreadError.
-        HostRequestCompletionEvent.Set()
+        ' through CommThreadError. Idle is set first, so a request posted as soon as the waiter
+        ' wakes is not overwritten.
         HostRequest = HostRequestModes.Idle
+        HostRequestCompletionEvent.Set()
 
     End Sub
 
@@ -440,7 +441,7 @@ Module CommSupport
         ' after ReadTimeout (2000 ms), and the monitor thread's Catch handles it.
         CommPort.Read(RxBuffer, 0, 4)
 
-        If (Timeout > 0) And (TxBuffer(0) = RxBuffer(0)) And (RxBuffer(3) = 44) Or (RxBuffer(3) = 46) Then
+        If (Timeout > 0) And (TxBuffer(0) = RxBuffer(0)) And ((RxBuffer(3) = 44) Or (RxBuffer(3) = 46)) Then
             RxVerComplete = True
         End If
 
@@ -571,7 +572,7 @@ Module CommSupport
 
             CompleteData = ReceiveSingleHostReplyPacket()
             ' ToInt16 reads bytes 1-2 low byte first and is signed, so bytes 255, 255 give -1.
-            DataUploadList.Add(BitConverter.ToInt16(RxBuffer, 1))
+            If CompleteData Then DataUploadList.Add(BitConverter.ToInt16(RxBuffer, 1))
 
         Loop Until CompleteData = False Or RxBuffer(3) = 46
 
@@ -1128,9 +1129,8 @@ Module CommSupport
                                   "- Disconnect/Reconnect USB Dongle" + vbCr + _
                                   "- Reselect COM Port in Preferences" + vbCr + _
                                   "- Retry Host or Sim Connect"
-                ' HostRequest is left unchanged, so a request that threw runs again on the next
-                ' pass while the status is still HostConnect.
-                HostRequestCompletionEvent.Set()
+                ' The request that threw ends here, so it does not run again on the next pass.
+                CompleteHostRequest()
 
             End Try
 

@@ -114,6 +114,9 @@ Public Class FlightDataManagerForm
                     Case RadioButton16.Enabled
                         RadioButton15.Checked = True
                 End Select
+                ' The checked flight is the one before the empty slot, ready to upload as below.
+                ActiveSegmentIndex = (Array.IndexOf(CommSupport.ActiveFlightDataSegment, &HFFFF) + 15) Mod 16
+                ActionButton.Enabled = True
             Else
                 ' Otherwise default to the highest-numbered stored flight, so Upload can be
                 ' pressed at once. With no flights, nothing is checked and the button stays
@@ -315,7 +318,7 @@ Public Class FlightDataManagerForm
 
         ActionButton.Enabled = True
         ActiveSegmentIndex = 0
-        DeleteAllButton.Enabled = False
+        DeleteAllButton.Enabled = True
 
     End Sub
 

@@ -36,10 +36,10 @@ Partial Public Class MainForm
                 BinaryWrite.Serialize(FileStreamX, FlightRecordX)
                 FileStreamX.Close()
                 FlightFileLabel.Text = IO.Path.GetFileName(SaveFileDialog1.FileName)
+                NoteUpdates = False
             Catch ex As Exception
                 ErrorDialog(ex.ToString)
             End Try
-            NoteUpdates = False
         End If
     End Sub
 
@@ -52,11 +52,13 @@ Partial Public Class MainForm
             Dim FlightRecordX As FlightRecord
             Try
                 If SystemRunning Then Cursor = Cursors.WaitCursor
-                Dim FileStreamX As New System.IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open)
-                Dim BinaryRead As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-                FlightRecordX = New FlightRecord
-                FlightRecordX = CType(BinaryRead.Deserialize(FileStreamX), FlightRecord)
-                FileStreamX.Close()
+                Using FileStreamX As New System.IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open)
+                    Dim BinaryRead As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                    ' Only the types of a flight record are built from the file.
+                    BinaryRead.Binder = New FlightRecordBinder()
+                    FlightRecordX = New FlightRecord
+                    FlightRecordX = CType(BinaryRead.Deserialize(FileStreamX), FlightRecord)
+                End Using
 
                 CommSupport.DataUploadList = FlightRecordX.FlightData
                 FlightNotesForm.TextBox1.Text = FlightRecordX.Notes
@@ -73,6 +75,28 @@ Partial Public Class MainForm
         End If
 
     End Sub
+
+    Private Class FlightRecordBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        ' Accept only the types that make up a flight record, as SettingsListBinder does for a
+        ' settings list. Any other type throws SerializationException, which the load's Catch
+        ' turns into the error dialog.
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            If typeName = GetType(FlightRecord).FullName Then
+                Return GetType(FlightRecord)
+            End If
+            If typeName.StartsWith("System.Collections.Generic.List`1[[System.Int16,") Then
+                Return GetType(List(Of Short))
+            End If
+            If typeName = "System.Int16[]" Then
+                Return GetType(Short())
+            End If
+            Throw New System.Runtime.Serialization.SerializationException("Unexpected type in flight file: " + typeName)
+        End Function
+
+    End Class
 
     Private Sub AnalyzeButton6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnalyzeButton6.Click
         Dim CSVWrite As IO.StreamWriter
@@ -138,6 +162,9 @@ Partial Public Class MainForm
                 CSVWrite.Close()
             Catch ex As Exception
                 ErrorDialog(ex.ToString)
+            Finally
+                ' A failure part way still writes the rows built so far and frees the file.
+                If CSVWrite IsNot Nothing Then CSVWrite.Close()
             End Try
         End If
     End Sub

@@ -30,13 +30,13 @@ Partial Public Class MainForm
                 ' FileShare.None stops other processes from opening the file while it is read. If
                 ' another process already has it open, the constructor throws and the error dialog
                 ' is shown.
-                Dim stream As Stream = New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read, FileShare.None)
+                Using stream As Stream = New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read, FileShare.None)
 
-                ' Deserialize RRC3 setup list from the file stream
-                SettingsList = binaryFormatter.Deserialize(stream)
+                    ' Deserialize RRC3 setup list from the file stream
+                    SettingsList = binaryFormatter.Deserialize(stream)
 
-                ' Close the file stream
-                stream.Close()
+                    ' Close the file stream, also when Deserialize throws
+                End Using
 
                 ' Update the GUI to reflect deserialized settings data
                 SetFileNameLabel.Text = System.IO.Path.GetFileName(OpenFileDialog1.FileName)
@@ -402,8 +402,8 @@ Partial Public Class MainForm
 
         ' Show the Legensd Selection Form
 
-        LegendPrinterForm.Left = (Me.Width - CommErrorForm.Width) / 2 + Me.Left
-        LegendPrinterForm.Top = (Me.Height - CommErrorForm.Height) / 2 + Me.Top
+        LegendPrinterForm.Left = (Me.Width - LegendPrinterForm.Width) / 2 + Me.Left
+        LegendPrinterForm.Top = (Me.Height - LegendPrinterForm.Height) / 2 + Me.Top
         ' Show opens the form modelessly, so the main form stays usable while it is open.
         LegendPrinterForm.Show()
 

@@ -60,12 +60,15 @@ Partial Public Class MainForm
         FolderBrowserDialog.Description = "Please Select a Folder to Save/Load RRC3 Data Files"
         FolderBrowserDialog.ShowNewFolderButton = True
 
-        FolderBrowserDialog.ShowDialog()
+        ' A cancelled dialog keeps the folder already chosen.
+        If FolderBrowserDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-        DataPathLabel.Text = FolderBrowserDialog.SelectedPath
-        My.Settings.StoragePath = FolderBrowserDialog.SelectedPath
+            DataPathLabel.Text = FolderBrowserDialog.SelectedPath
+            My.Settings.StoragePath = FolderBrowserDialog.SelectedPath
 
-        My.Settings.Save()
+            My.Settings.Save()
+
+        End If
 
     End Sub
    

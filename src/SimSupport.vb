@@ -52,6 +52,10 @@ Module SimSupport
 
         'remove any existing controls
         If My.Forms.MainForm.SimulatorGraphPanel.HasChildren = True Then
+            ' Clear does not dispose, so each chart taken off the panel is disposed first.
+            For Each OldChart As Control In My.Forms.MainForm.SimulatorGraphPanel.Controls.Cast(Of Control).ToArray()
+                OldChart.Dispose()
+            Next
             My.Forms.MainForm.SimulatorGraphPanel.Controls.Clear()
         End If
 

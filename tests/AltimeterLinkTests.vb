@@ -201,12 +201,13 @@ Public Class AltimeterLinkTests
     <Fact>
     Public Sub SilentAltimeterEndsTheRequestWithTheFailMessageAndFreesThePort()
         Connect(2, Form.DiagButton1)
+        Dim LogBefore = Altimeter.Log().Length
         Altimeter.Signal("STOP")
         Try
             Ui(Sub() Form.DiagButton3.PerformClick())
             WaitUntil(Function() Ui(Function() mDACS.My.MyProject.Forms.CommErrorForm.Visible))
-            ' The monitor thread runs the request once more and its read times out (2 s) before the port
-            ' is closed under it: wait that out here, or its error would end the next test's connection.
+            ' The monitor thread's next pass may still meet the port as it is closed: wait that out here,
+            ' or its error would end the next test's connection.
             Thread.Sleep(3000)
             Assert.Contains("Comm Monitor", Ui(Function() mDACS.My.MyProject.Forms.CommErrorForm.ErrorLabel.Text))
             Assert.Equal(HostRequestModes.Idle, HostRequest)
@@ -216,6 +217,10 @@ Public Class AltimeterLinkTests
         Finally
             Altimeter.Signal("CONT")
         End Try
+        ' The request that failed was sent once, not again: the altimeter, let go, answers it once.
+        WaitUntil(Function() Altimeter.Log().Substring(LogBefore).Contains("V0 = "))
+        Thread.Sleep(1000)
+        Assert.Single(Altimeter.Log().Substring(LogBefore).Split(ChrW(10)).Where(Function(Line) Line.Contains("V0 = ")))
     End Sub
 
 End Class

@@ -39,15 +39,43 @@ Public Class AnalysisPageTests
     End Sub
 
     <Fact>
+    Public Sub GradientModelPeaksBetweenTheLaunchAndApogeeTemperatures()
+        ' 20 C at launch and 10 C at apogee put the peak between the altitudes of the lowest pressure at
+        ' 10 C and at 20 C, with the drogue event marking apogee or, without it, the lowest pressure.
+        mDACS.My.Settings.Geopotential = True : mDACS.My.Settings.Atmosphere = False
+        mDACS.My.Settings.LaunchTemp = 20 : mDACS.My.Settings.ApogeeTemp = 10
+        Try
+            Dim Flight = SampleFlight("flight01.txt")
+            For Each Items In {Flight, Flight.Where(Function(Item) Item <> 31000).ToList()}
+                LoadFlight(Items)
+                Dim Lowest = AnalysisSupport.FlightMillibarList.Min()
+                Assert.InRange(AnalysisSupport.eAP, AnalysisSupport.CalcAltitudeAGL(Lowest, 10), AnalysisSupport.CalcAltitudeAGL(Lowest, 20))
+            Next
+        Finally
+            mDACS.My.Settings.Geopotential = False : mDACS.My.Settings.Atmosphere = True
+            mDACS.My.Settings.LaunchTemp = 15 : mDACS.My.Settings.ApogeeTemp = 15
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FlightRecordKeepsItemsAndNotes()
         Dim Record As New AnalysisSupport.FlightRecord With {.FlightData = SampleFlight("flight02.txt"), .Notes = "Windy, 2 launches"}
         Dim Formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+        ' The flight file load reads with this binder.
+        Dim Binder = GetType(MainForm).GetNestedType("FlightRecordBinder", Reflection.BindingFlags.NonPublic)
+        Dim Loading As New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = CType(Activator.CreateInstance(Binder, True), Runtime.Serialization.SerializationBinder)}
         Using Stream As New IO.MemoryStream()
             Formatter.Serialize(Stream, Record)
             Stream.Position = 0
-            Dim Loaded = CType(Formatter.Deserialize(Stream), AnalysisSupport.FlightRecord)
+            Dim Loaded = CType(Loading.Deserialize(Stream), AnalysisSupport.FlightRecord)
             Assert.Equal(Record.FlightData, Loaded.FlightData)
             Assert.Equal("Windy, 2 launches", Loaded.Notes)
+        End Using
+        Using Stream As New IO.MemoryStream()
+            Formatter.Serialize(Stream, New List(Of String) From {"9951"})
+            Stream.Position = 0
+            Dim Refused = Assert.Throws(Of Runtime.Serialization.SerializationException)(Function() Loading.Deserialize(Stream))
+            Assert.StartsWith("Unexpected type in flight file: System.Collections.Generic.List`1[[System.String", Refused.Message)
         End Using
     End Sub
 

@@ -29,6 +29,10 @@ Public Class PreferencesTests
             For Each Setting As Configuration.SettingsProperty In mDACS.My.Settings.Properties
                 Assert.Equal(If(mDACS.My.Settings(Setting.Name), ""), If(Restarted(Setting.Name), ""))
             Next
+            ' A cancelled folder choice keeps the data folder.
+            mDACS.My.Settings.StoragePath = Path.GetTempPath()
+            Answering(Sub() Click(Form.FolderButton), DialogResult.Cancel)
+            Assert.Equal(Path.GetTempPath(), mDACS.My.Settings.StoragePath)
         Finally
             Ui(Sub()
                    Form.FeetButton.PerformClick()

@@ -62,8 +62,7 @@ Public Class AnalysisPageTests
         Dim Record As New AnalysisSupport.FlightRecord With {.FlightData = SampleFlight("flight02.txt"), .Notes = "Windy, 2 launches"}
         Dim Formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
         ' The flight file load reads with this binder.
-        Dim Binder = GetType(MainForm).GetNestedType("FlightRecordBinder", Reflection.BindingFlags.NonPublic)
-        Dim Loading As New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = CType(Activator.CreateInstance(Binder, True), Runtime.Serialization.SerializationBinder)}
+        Dim Loading = FileFormatter("FlightRecordBinder")
         Using Stream As New IO.MemoryStream()
             Formatter.Serialize(Stream, Record)
             Stream.Position = 0

@@ -11,8 +11,7 @@ Public Class SettingsTests
 
     ''' <summary>A BinaryFormatter with the binder the settings file load uses.</summary>
     Private Function SettingsFileFormatter() As BinaryFormatter
-        Dim Binder = GetType(mDACS.MainForm).GetNestedType("SettingsListBinder", BindingFlags.NonPublic)
-        Return New BinaryFormatter With {.Binder = CType(Activator.CreateInstance(Binder, True), Runtime.Serialization.SerializationBinder)}
+        Return FileFormatter("SettingsListBinder")
     End Function
 
     ''' <summary>Shows the settings page with a loaded settings list and lets the status timer enable its buttons.</summary>

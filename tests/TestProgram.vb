@@ -55,6 +55,12 @@ Friend Module TestProgram
             Select(Function(Line) CShort(Line.Split()(0))).ToList()
     End Function
 
+    ''' <summary>A BinaryFormatter with one of the main window's file binders, as its file loads use it.</summary>
+    Function FileFormatter(BinderName As String) As Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        Dim Binder = GetType(mDACS.MainForm).GetNestedType(BinderName, Reflection.BindingFlags.NonPublic)
+        Return New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = CType(Activator.CreateInstance(Binder, True), Runtime.Serialization.SerializationBinder)}
+    End Function
+
     ''' <summary>Runs action on the window's thread, answers each modal dialog it opens with OK and returns their messages.</summary>
     Function Answering(action As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
         Dim Messages As New List(Of String)

@@ -1,9 +1,3 @@
-Imports System.Globalization.CultureInfo
-Imports mDACS.DataAcquisitionCard
-Imports mDACS.LoadCellCal
-Imports System.ComponentModel
-Imports mDACS.NationalInstruments
-Imports mDACS.Support
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 

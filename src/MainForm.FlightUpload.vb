@@ -1,5 +1,3 @@
-Imports System.Math
-
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 

@@ -1,12 +1,7 @@
 Imports System.Net
 Imports System.IO
-Imports System.IO.Ports
-Imports System.ComponentModel
 Imports System.Media
 
-Imports System.Math
-Imports DevExpress.XtraTab
-Imports DevExpress.XtraBars
 Imports DevExpress.XtraEditors.Controls
 
 

@@ -1,9 +1,3 @@
-Imports DevExpress.XtraGauges.Core.Base
-Imports DevExpress.XtraGauges.Core.Model
-Imports DevExpress.XtraGauges.Win.Base
-Imports DevExpress.XtraGauges.Core.Drawing
-Imports DevExpress.XtraGauges.Win
-
 Partial Class MainForm
     Inherits System.Windows.Forms.Form
 

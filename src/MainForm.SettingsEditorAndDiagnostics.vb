@@ -1,17 +1,6 @@
-Imports DevExpress.XtraCharts
-Imports mDACS.CommSupport
-Imports DevExpress.XtraBars
-Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraPrintingLinks
-Imports DevExpress.XtraGauges
-Imports DevExpress.XtraGauges.Core
 Imports DevExpress.XtraGauges.Core.Base
 Imports DevExpress.XtraGauges.Core.Model
-Imports DevExpress.XtraGauges.Win
-Imports DevExpress.XtraGauges.Win.Base
-Imports DevExpress.XtraGauges.Win.Gauges.Circular
-Imports DevExpress.XtraGauges.Win.Gauges.Linear
-Imports System.Threading
 
 
 Partial Public Class MainForm

@@ -1,5 +1,3 @@
-Imports System.IO.Ports
-Imports System.Threading
 Imports System.IO
 Imports System.Runtime.Serialization.Formatters.Binary
 

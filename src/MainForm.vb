@@ -1,13 +1,3 @@
-Imports System.IO.Ports
-Imports System.Threading
-Imports DevExpress.XtraCharts
-Imports DevExpress.XtraGauges
-Imports DevExpress.XtraPrinting
-Imports DevExpress.XtraBars
-Imports DevExpress.XtraEditors
-Imports System.Math
-Imports System.ComponentModel
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form

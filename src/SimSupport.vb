@@ -1,15 +1,6 @@
 Option Explicit On
 
 Imports DevExpress.XtraCharts
-Imports DevExpress.XtraGauges
-Imports DevExpress.XtraGauges.Core
-Imports DevExpress.XtraGauges.Core.Base
-Imports DevExpress.XtraGauges.Core.Model
-Imports DevExpress.XtraGauges.Win
-Imports DevExpress.XtraGauges.Win.Base
-Imports DevExpress.XtraGauges.Win.Gauges.Circular
-Imports DevExpress.XtraGauges.Win.Gauges.Digital
-Imports DevExpress.XtraGauges.Win.Gauges.Linear
 
 ''' <summary>
 ''' Holds the simulated flight. The chart builders fill the two lists at 20 samples per second, and

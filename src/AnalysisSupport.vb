@@ -185,12 +185,12 @@ Module AnalysisSupport
     '*********************************************************************************
     Public Sub ProcessUploadList()
 
-        Dim d As Integer, i As Integer, ElevationDataItem As Integer
-        Dim event_type As Integer
+        Dim ItemIndex As Integer, DataItem As Integer, PressureSampleCount As Integer
+        Dim EventCode As Integer
 
         Try
-            ElevationDataItem = 0
-            event_type = 0  'N/A
+            PressureSampleCount = 0
+            EventCode = 0  'N/A
             FlightAuxIndex = -1
             FlightDrogueIndex = -1
             FlightMainIndex = -1
@@ -205,51 +205,51 @@ Module AnalysisSupport
             FlightTemperatureList.Clear()
             FlightVoltageList.Clear()
 
-            For d = 0 To DataUploadList.Count - 1
+            For ItemIndex = 0 To DataUploadList.Count - 1
 
                 ' Items 0 to 2 are a fixed header of power-up temperature, power-up voltage and
                 ' pad time, and are not range-checked. Later items are sorted by value range, and
                 ' -1 is tested before the general negative branch so it is skipped.
-                i = DataUploadList.Item(d)
-                If d = 0 Then
-                    PowerUpTemp = ProcessTemp(i)
-                ElseIf d = 1 Then
-                    PowerUpVoltage = VoltageConversion(i - 32000)
-                ElseIf d = 2 Then
-                    PadTime = i  'in seconds
-                ElseIf i = -1 Then
+                DataItem = DataUploadList.Item(ItemIndex)
+                If ItemIndex = 0 Then
+                    PowerUpTemp = ProcessTemp(DataItem)
+                ElseIf ItemIndex = 1 Then
+                    PowerUpVoltage = VoltageConversion(DataItem - 32000)
+                ElseIf ItemIndex = 2 Then
+                    PadTime = DataItem  'in seconds
+                ElseIf DataItem = -1 Then
 
-                ElseIf (i >= &HBB8 And i <= &H2EE0) Then     'DATA~ item 3000...12000 => (3000...12000) * 10 = 30000...120000
+                ElseIf (DataItem >= &HBB8 And DataItem <= &H2EE0) Then     'DATA~ item 3000...12000 => (3000...12000) * 10 = 30000...120000
                     ' Tenths of a millibar: 3000 to 12000 gives 300.0 to 1200.0 mb, e.g. 10132
                     ' gives 1013.2 mb.
-                    FlightMillibarList.Add(i / 10.0)  'convert to real number by dividing by 10
-                    ElevationDataItem = ElevationDataItem + 1     'count altitude samples (every-other sample)
-                ElseIf (i < 0) Then      '(-133) ... (-4687)
+                    FlightMillibarList.Add(DataItem / 10.0)  'convert to real number by dividing by 10
+                    PressureSampleCount = PressureSampleCount + 1     'count altitude samples (every-other sample)
+                ElseIf (DataItem < 0) Then      '(-133) ... (-4687)
                     ' Negative items other than -1 carry hundredths of a millibar: -4687 gives
                     ' 46.87 mb and -133 gives 1.33 mb.
-                    FlightMillibarList.Add(i * -0.01)
-                    ElevationDataItem = ElevationDataItem + 1     'count altitude samples (every-other sample)
-                ElseIf (i >= &H6978 And i <= &H7147) Then      'TEMP~  item 27000...28999 => temperature in deg C
-                    FlightTemperatureList.Add(ProcessTemp(i))
-                ElseIf (i >= &H7148 And i <= &H7918) Then     'EVENT~ item 29000...31000 => (item - 28000) / 1000 => event type
+                    FlightMillibarList.Add(DataItem * -0.01)
+                    PressureSampleCount = PressureSampleCount + 1     'count altitude samples (every-other sample)
+                ElseIf (DataItem >= &H6978 And DataItem <= &H7147) Then      'TEMP~  item 27000...28999 => temperature in deg C
+                    FlightTemperatureList.Add(ProcessTemp(DataItem))
+                ElseIf (DataItem >= &H7148 And DataItem <= &H7918) Then     'EVENT~ item 29000...31000 => (item - 28000) / 1000 => event type
                     ' Integer assignment rounds the quotient: 29000 gives 1 (aux), 30000 gives 2
                     ' (main), 31000 gives 3 (drogue), and 29600 also rounds to 2.
-                    event_type = (i - 28000) / 1000.0
-                    FlightEventList.Add(event_type)
-                    Select Case (event_type)
+                    EventCode = (DataItem - 28000) / 1000.0
+                    FlightEventList.Add(EventCode)
+                    Select Case (EventCode)
                         Case DrogueEvent
-                            ' ElevationDataItem is the count of pressure samples so far, so the
+                            ' PressureSampleCount is the count of pressure samples so far, so the
                             ' stored index is that of the next pressure sample. A repeated event
                             ' overwrites its earlier index.
-                            FlightDrogueIndex = ElevationDataItem
+                            FlightDrogueIndex = PressureSampleCount
                         Case MainEvent
-                            FlightMainIndex = ElevationDataItem
+                            FlightMainIndex = PressureSampleCount
                         Case AuxEvent
-                            FlightAuxIndex = ElevationDataItem
+                            FlightAuxIndex = PressureSampleCount
                     End Select
-                ElseIf (i >= 32000 And i <= 32767) Then     'Vxxxx (batt+5v) item 32000...32767 => voltage
+                ElseIf (DataItem >= 32000 And DataItem <= 32767) Then     'Vxxxx (batt+5v) item 32000...32767 => voltage
                     ' The 32000 offset is removed first: 32514 gives about 10.0 V.
-                    FlightVoltageList.Add(VoltageConversion(i - 32000))
+                    FlightVoltageList.Add(VoltageConversion(DataItem - 32000))
                 Else
                     'invalid item--value not understood by transmitter
                 End If

@@ -363,10 +363,10 @@ Module CommSupport
     End Sub
 
     ' -----------------------------------------
-    '  Standard RX Handshake Re-Request String
+    '  Host Reply Fail Error Text
     ' -----------------------------------------
 
-    Public Sub HostReplyFailDialog()
+    Public Sub SetHostReplyFailError()
 
         ' Only stores the text in CommThreadError; nothing is displayed from here.
         CommThreadError = "Comm Monitor Fail or Timeout" + vbCr + vbCr + _
@@ -421,7 +421,7 @@ Module CommSupport
     ''' </summary>
     Public Function ReceiveSingleHostReplyPacket() As Boolean
 
-        Dim RxVerComplete As Boolean = False
+        Dim ReplyValid As Boolean = False
         Dim Timeout As Integer
 
         ' Zeroed first, so a short read leaves zeros rather than bytes from the previous reply.
@@ -442,10 +442,10 @@ Module CommSupport
         CommPort.Read(RxBuffer, 0, 4)
 
         If (Timeout > 0) And (TxBuffer(0) = RxBuffer(0)) And ((RxBuffer(3) = 44) Or (RxBuffer(3) = 46)) Then
-            RxVerComplete = True
+            ReplyValid = True
         End If
 
-        Return RxVerComplete
+        Return ReplyValid
 
     End Function
 
@@ -478,7 +478,7 @@ Module CommSupport
 
             Else
 
-                HostReplyFailDialog()
+                SetHostReplyFailError()
                 Exit For
 
             End If
@@ -505,7 +505,7 @@ Module CommSupport
         CommPort.Write(TxBuffer, 0, 4)
 
         If ReceiveSingleHostReplyPacket() = False Then
-            HostReplyFailDialog()
+            SetHostReplyFailError()
         End If
 
         CompleteHostRequest()
@@ -541,7 +541,7 @@ Module CommSupport
         Loop Until (ReplyOK = False) Or (SegmentSelect = 16)
 
         If (ReplyOK = False) Then
-            HostReplyFailDialog()
+            SetHostReplyFailError()
         End If
 
         CompleteHostRequest()
@@ -556,7 +556,7 @@ Module CommSupport
 
     Public Sub HostFlightDataUpload()
 
-        Dim CompleteData As Boolean
+        Dim ReplyOK As Boolean
 
         TxBuffer(0) = Asc("D")
         TxBuffer(1) = FlightDataManagerForm.ActiveSegmentIndex
@@ -570,14 +570,14 @@ Module CommSupport
 
         Do
 
-            CompleteData = ReceiveSingleHostReplyPacket()
+            ReplyOK = ReceiveSingleHostReplyPacket()
             ' ToInt16 reads bytes 1-2 low byte first and is signed, so bytes 255, 255 give -1.
-            If CompleteData Then DataUploadList.Add(BitConverter.ToInt16(RxBuffer, 1))
+            If ReplyOK Then DataUploadList.Add(BitConverter.ToInt16(RxBuffer, 1))
 
-        Loop Until CompleteData = False Or RxBuffer(3) = 46
+        Loop Until ReplyOK = False Or RxBuffer(3) = 46
 
-        If CompleteData = False Then
-            HostReplyFailDialog()
+        If ReplyOK = False Then
+            SetHostReplyFailError()
         End If
 
         CompleteHostRequest()
@@ -612,7 +612,7 @@ Module CommSupport
 
             Else
 
-                HostReplyFailDialog()
+                SetHostReplyFailError()
                 Exit For
 
             End If
@@ -643,7 +643,7 @@ Module CommSupport
             TxBuffer(3) = Asc("?")
             CommPort.Write(TxBuffer, 0, 4)
             If ReceiveSingleHostReplyPacket() = False Then
-                HostReplyFailDialog()
+                SetHostReplyFailError()
                 Exit For
 
             End If
@@ -659,7 +659,7 @@ Module CommSupport
             CommPort.Write(TxBuffer, 0, 4)
             If ReceiveSingleHostReplyPacket() = False Then
 
-                HostReplyFailDialog()
+                SetHostReplyFailError()
 
 
             End If
@@ -691,7 +691,7 @@ Module CommSupport
                 ' The raw count is divided by 51.42, e.g. 463 gives about 9.00.
                 DiagVoltageData(DiagSelect) = (RxBuffer(1) + RxBuffer(2) * 256) / 51.42
             Else
-                HostReplyFailDialog()
+                SetHostReplyFailError()
                 Exit For
 
             End If
@@ -708,7 +708,7 @@ Module CommSupport
             If ReceiveSingleHostReplyPacket() = True Then
                 DiagUserData = RxBuffer(1) + RxBuffer(2) * 256
             Else
-                HostReplyFailDialog()
+                SetHostReplyFailError()
 
             End If
 
@@ -724,7 +724,7 @@ Module CommSupport
             If ReceiveSingleHostReplyPacket() = True Then
                 DiagBaroData = RxBuffer(1) + RxBuffer(2) * 256
             Else
-                HostReplyFailDialog()
+                SetHostReplyFailError()
 
             End If
 
@@ -740,7 +740,7 @@ Module CommSupport
             If ReceiveSingleHostReplyPacket() = True Then
                 DiagTempData = RxBuffer(1) + RxBuffer(2) * 256
             Else
-                HostReplyFailDialog()
+                SetHostReplyFailError()
 
             End If
 
@@ -767,7 +767,7 @@ Module CommSupport
         CommPort.Write(TxBuffer, 0, 4)
 
         If ReceiveSingleHostReplyPacket() = False Then
-            HostReplyFailDialog()
+            SetHostReplyFailError()
         End If
 
         CompleteHostRequest()
@@ -806,7 +806,7 @@ Module CommSupport
                     End If
                 End If
             Else
-                HostReplyFailDialog()
+                SetHostReplyFailError()
                 Exit For
 
             End If
@@ -825,10 +825,10 @@ Module CommSupport
 
     Public Sub HostSettingsWrite()
 
-        Dim NullReply As Boolean
+        Dim WriteFailed As Boolean
         Dim AddressIndex As Byte
 
-        NullReply = False
+        WriteFailed = False
 
         For AddressIndex = 0 To 15
 
@@ -844,11 +844,11 @@ Module CommSupport
                 ' Each write must come back as 'M', the same two value bytes and '.', otherwise
                 ' the loop stops before 'W'.
                 If (RxBuffer(0) <> Asc("M")) Or (RxBuffer(1) <> TxBuffer(2)) Or (RxBuffer(2) <> TxBuffer(3)) Or (RxBuffer(3) <> Asc(".")) Then
-                    NullReply = True
+                    WriteFailed = True
                     Exit For
                 End If
             Else
-                NullReply = True
+                WriteFailed = True
                 Exit For
 
             End If
@@ -856,7 +856,7 @@ Module CommSupport
         Next
 
         ' 'W' is sent only after all 16 values came back matching.
-        If NullReply = False Then
+        If WriteFailed = False Then
 
             TxBuffer(0) = Asc("W")
             TxBuffer(1) = Asc("-")
@@ -865,16 +865,16 @@ Module CommSupport
             CommPort.Write(TxBuffer, 0, 4)
             If ReceiveSingleHostReplyPacket() = True Then
                 If (RxBuffer(0) <> Asc("W")) Or (RxBuffer(3) <> Asc(".")) Then
-                    NullReply = True
+                    WriteFailed = True
                 End If
             Else
-                NullReply = True
+                WriteFailed = True
             End If
 
         End If
 
-        If NullReply = True Then
-            HostReplyFailDialog()
+        If WriteFailed = True Then
+            SetHostReplyFailError()
         End If
 
         CompleteHostRequest()
@@ -898,7 +898,7 @@ Module CommSupport
 
         If ReceiveSingleHostReplyPacket() = False Then
 
-            HostReplyFailDialog()
+            SetHostReplyFailError()
 
         Else
             DiagBatchNumber = RxBuffer(1) + RxBuffer(2) * 256

@@ -14,7 +14,7 @@ Public Class FlightDataManagerForm
     ''' Runs on every showing, so a reused instance rebuilds its buttons from the current segment
     ''' table.
     ''' </summary>
-    Private Sub FlightDataInterfaceForm_Shown(ByVal sender As System.Object, ByVal e As EventArgs) Handles Me.Shown
+    Private Sub FlightDataManagerForm_Shown(ByVal sender As System.Object, ByVal e As EventArgs) Handles Me.Shown
         FormShowRefresh()
     End Sub
 

@@ -4,7 +4,7 @@
 Public Class LegendPrinterForm
 
 
-    Private Sub PrintBASELegend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintBASEButton.Click
+    Private Sub PrintBASEButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintBASEButton.Click
 
         MainForm.PrintBasicLegendSheet()
 
@@ -18,10 +18,7 @@ Public Class LegendPrinterForm
     End Sub
 
 
-    ''' <summary>
-    ''' Wired to PrintTELEMButton by its Handles clause, despite the name.
-    ''' </summary>
-    Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintTELEMButton.Click
+    Private Sub PrintTELEMButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintTELEMButton.Click
 
         MainForm.PrintTelemetryLegendSheet()
 

@@ -13,7 +13,7 @@ Partial Public Class MainForm
 
     Private Sub AnalyzeButton4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnalyzeButton4.Click
         Dim BinaryWrite As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-        Dim FlightRecordX As FlightRecord
+        Dim Record As FlightRecord
 
         SaveFileDialog1.InitialDirectory = My.Settings.StoragePath
         SaveFileDialog1.Title = "Save RRC3 Flight File Data"
@@ -27,14 +27,14 @@ Partial Public Class MainForm
 
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
-                FlightRecordX = New FlightRecord
-                FlightRecordX.FlightData = CommSupport.DataUploadList
-                FlightRecordX.Notes = FlightNotesForm.TextBox1.Text
+                Record = New FlightRecord
+                Record.FlightData = CommSupport.DataUploadList
+                Record.Notes = FlightNotesForm.TextBox1.Text
 
-                Dim FileStreamX As New System.IO.FileStream(SaveFileDialog1.FileName, IO.FileMode.Create)
+                Dim OutputStream As New System.IO.FileStream(SaveFileDialog1.FileName, IO.FileMode.Create)
                 BinaryWrite = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-                BinaryWrite.Serialize(FileStreamX, FlightRecordX)
-                FileStreamX.Close()
+                BinaryWrite.Serialize(OutputStream, Record)
+                OutputStream.Close()
                 FlightFileLabel.Text = IO.Path.GetFileName(SaveFileDialog1.FileName)
                 NoteUpdates = False
             Catch ex As Exception
@@ -49,19 +49,19 @@ Partial Public Class MainForm
         OpenFileDialog1.Filter = "RRC3 Flight File (*.rff)|*.rff"
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim FlightRecordX As FlightRecord
+            Dim Record As FlightRecord
             Try
                 If SystemRunning Then Cursor = Cursors.WaitCursor
-                Using FileStreamX As New System.IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open)
+                Using InputStream As New System.IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open)
                     Dim BinaryRead As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
                     ' Only the types of a flight record are built from the file.
                     BinaryRead.Binder = New FlightRecordBinder()
-                    FlightRecordX = New FlightRecord
-                    FlightRecordX = CType(BinaryRead.Deserialize(FileStreamX), FlightRecord)
+                    Record = New FlightRecord
+                    Record = CType(BinaryRead.Deserialize(InputStream), FlightRecord)
                 End Using
 
-                CommSupport.DataUploadList = FlightRecordX.FlightData
-                FlightNotesForm.TextBox1.Text = FlightRecordX.Notes
+                CommSupport.DataUploadList = Record.FlightData
+                FlightNotesForm.TextBox1.Text = Record.Notes
                 ClearGraph(True)
                 DisableGraphControls()
                 ProcessUploadList()
@@ -102,7 +102,7 @@ Partial Public Class MainForm
         Dim CSVWrite As IO.StreamWriter
         Dim LineItem As String
         Dim ElapsedTime As Single
-        Dim PointX As Integer
+        Dim PointIndex As Integer
 
         SaveFileDialog1.InitialDirectory = My.Settings.StoragePath
         SaveFileDialog1.Title = "Save RRC3 Flight Data to CSV File"
@@ -124,24 +124,24 @@ Partial Public Class MainForm
 
                 'create line for each altitude data point
                 ElapsedTime = 0
-                For PointX = 0 To ChartControl2.Series("Altitude").Points.Count - 1
+                For PointIndex = 0 To ChartControl2.Series("Altitude").Points.Count - 1
                     'create line for each altitude data point
-                    LineItem = Format(ElapsedTime, "0.00").ToString & "," & ChartControl2.Series("Altitude").Points(PointX).Values(0).ToString
-                    LineItem &= "," & Format(FlightMillibarList(PointX), "0.00").ToString
-                    If VelCheckBox.Checked Then LineItem &= "," & ChartControl2.Series("Velocity").Points(PointX).Values(0).ToString
+                    LineItem = Format(ElapsedTime, "0.00").ToString & "," & ChartControl2.Series("Altitude").Points(PointIndex).Values(0).ToString
+                    LineItem &= "," & Format(FlightMillibarList(PointIndex), "0.00").ToString
+                    If VelCheckBox.Checked Then LineItem &= "," & ChartControl2.Series("Velocity").Points(PointIndex).Values(0).ToString
                     If TempCheckBox.Checked Then
                         LineItem &= ","
                         Try
-                            LineItem &= ChartControl2.Series("Temperature").Points(CInt(Int(PointX / 20))).Values(0).ToString
+                            LineItem &= ChartControl2.Series("Temperature").Points(CInt(Int(PointIndex / 20))).Values(0).ToString
                         Catch
                         End Try
                     End If
                     If EventCheckBox.Checked Then
-                        If PointX = FlightDrogueIndex Then
+                        If PointIndex = FlightDrogueIndex Then
                             LineItem &= ", Drogue"
-                        ElseIf PointX = FlightMainIndex Then
+                        ElseIf PointIndex = FlightMainIndex Then
                             LineItem &= ", Main"
-                        ElseIf PointX = FlightAuxIndex Then
+                        ElseIf PointIndex = FlightAuxIndex Then
                             LineItem &= ", Aux"
                         Else
                             LineItem &= ", -"
@@ -150,14 +150,14 @@ Partial Public Class MainForm
                     If VoltCheckBox.Checked Then
                         LineItem &= ","
                         Try
-                            LineItem &= ChartControl2.Series("Voltage").Points(CInt(Int(PointX / 20))).Values(0).ToString
+                            LineItem &= ChartControl2.Series("Voltage").Points(CInt(Int(PointIndex / 20))).Values(0).ToString
                         Catch
                         End Try
                     End If
 
                     CSVWrite.WriteLine(LineItem)
                     ElapsedTime += 0.05
-                Next PointX
+                Next PointIndex
 
                 CSVWrite.Close()
             Catch ex As Exception
@@ -188,8 +188,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub AnalyzeButton10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnalyzeButton10.Click
-        Dim RowX As Single
-        Dim PointX As Integer
+        Dim ElapsedTime As Single
+        Dim PointIndex As Integer
 
         InspectionForm.DataGridView1.Rows.Clear()
 
@@ -216,31 +216,31 @@ Partial Public Class MainForm
         End If
 
         'create line for each altitude data point
-        RowX = 0
-        For PointX = 0 To ChartControl2.Series("Altitude").Points.Count - 1
+        ElapsedTime = 0
+        For PointIndex = 0 To ChartControl2.Series("Altitude").Points.Count - 1
             'create line for each altitude data point
             Dim RowString(2) As String
-            RowString(0) = Format(RowX, "0.00").ToString
-            RowString(1) = ChartControl2.Series("Altitude").Points(PointX).Values(0).ToString
-            RowString(2) = Format(FlightMillibarList(PointX), "0.00").ToString
+            RowString(0) = Format(ElapsedTime, "0.00").ToString
+            RowString(1) = ChartControl2.Series("Altitude").Points(PointIndex).Values(0).ToString
+            RowString(2) = Format(FlightMillibarList(PointIndex), "0.00").ToString
             If VelCheckBox.Checked Then
                 Array.Resize(RowString, RowString.Length + 1)
-                RowString(RowString.Length - 1) = ChartControl2.Series("Velocity").Points(PointX).Values(0).ToString
+                RowString(RowString.Length - 1) = ChartControl2.Series("Velocity").Points(PointIndex).Values(0).ToString
             End If
             If TempCheckBox.Checked Then
                 Array.Resize(RowString, RowString.Length + 1)
                 Try
-                    RowString(RowString.Length - 1) = ChartControl2.Series("Temperature").Points(CInt(Int(PointX / 20))).Values(0).ToString
+                    RowString(RowString.Length - 1) = ChartControl2.Series("Temperature").Points(CInt(Int(PointIndex / 20))).Values(0).ToString
                 Catch
                 End Try
             End If
             If EventCheckBox.Checked Then
                 Array.Resize(RowString, RowString.Length + 1)
-                If PointX = FlightDrogueIndex Then
+                If PointIndex = FlightDrogueIndex Then
                     RowString(RowString.Length - 1) = "Drogue"
-                ElseIf PointX = FlightMainIndex Then
+                ElseIf PointIndex = FlightMainIndex Then
                     RowString(RowString.Length - 1) = "Main"
-                ElseIf PointX = FlightAuxIndex Then
+                ElseIf PointIndex = FlightAuxIndex Then
                     RowString(RowString.Length - 1) = "Aux"
                 Else
                     RowString(RowString.Length - 1) = "-"
@@ -249,14 +249,14 @@ Partial Public Class MainForm
             If VoltCheckBox.Checked Then
                 Array.Resize(RowString, RowString.Length + 1)
                 Try
-                    RowString(RowString.Length - 1) = ChartControl2.Series("Voltage").Points(CInt(Int(PointX / 20))).Values(0).ToString
+                    RowString(RowString.Length - 1) = ChartControl2.Series("Voltage").Points(CInt(Int(PointIndex / 20))).Values(0).ToString
                 Catch
                 End Try
             End If
 
             InspectionForm.DataGridView1.Rows.Add(RowString)
-            RowX += 0.05
-        Next PointX
+            ElapsedTime += 0.05
+        Next PointIndex
         InspectionForm.ShowDialog()
     End Sub
 
@@ -322,8 +322,8 @@ Partial Public Class MainForm
         Else
             If VelSmoothCheckBox.Checked Then
                 VelSmoothCheckBox.Checked = False
-                Dim MainSeries As Series = ChartControl2.Series("Velocity")
-                CType(CType(MainSeries.View, SwiftPlotSeriesView).Indicators, IndicatorCollection).RemoveAt(0)
+                Dim VelocitySeries As Series = ChartControl2.Series("Velocity")
+                CType(CType(VelocitySeries.View, SwiftPlotSeriesView).Indicators, IndicatorCollection).RemoveAt(0)
             End If
             VelSmoothCheckBox.Enabled = False
 
@@ -333,41 +333,41 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub AltSmoothCheck_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AltSmoothCheckBox.Click
+    Private Sub AltSmoothCheckBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AltSmoothCheckBox.Click
         If AltSmoothCheckBox.Checked Then
             If My.Settings.SMA Then
-                Dim Smooth1 As New SimpleMovingAverage
-                Smooth1.PointsCount = My.Settings.SmoothPoints
-                CType(CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(Smooth1, DevExpress.XtraCharts.Indicator))
-                Smooth1.LineStyle.Thickness = 2
-                Smooth1.Color = Color.DarkBlue
+                Dim SimpleAverage As New SimpleMovingAverage
+                SimpleAverage.PointsCount = My.Settings.SmoothPoints
+                CType(CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(SimpleAverage, DevExpress.XtraCharts.Indicator))
+                SimpleAverage.LineStyle.Thickness = 2
+                SimpleAverage.Color = Color.DarkBlue
             Else
-                Dim Smooth2 As New TriangularMovingAverage
-                Smooth2.PointsCount = My.Settings.SmoothPoints
-                CType(CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(Smooth2, DevExpress.XtraCharts.Indicator))
-                Smooth2.LineStyle.Thickness = 2
-                Smooth2.Color = Color.DarkBlue
+                Dim TriangularAverage As New TriangularMovingAverage
+                TriangularAverage.PointsCount = My.Settings.SmoothPoints
+                CType(CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(TriangularAverage, DevExpress.XtraCharts.Indicator))
+                TriangularAverage.LineStyle.Thickness = 2
+                TriangularAverage.Color = Color.DarkBlue
             End If
         Else
             CType(CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).RemoveAt(0)
         End If
     End Sub
 
-    Private Sub VelSmoothCheck_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles VelSmoothCheckBox.Click
+    Private Sub VelSmoothCheckBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles VelSmoothCheckBox.Click
         Try
             If VelSmoothCheckBox.Checked Then
                 If My.Settings.SMA Then
-                    Dim Smooth1 As New SimpleMovingAverage
-                    Smooth1.PointsCount = My.Settings.SmoothPoints
-                    CType(CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(Smooth1, DevExpress.XtraCharts.Indicator))
-                    Smooth1.LineStyle.Thickness = 2
-                    Smooth1.Color = Color.DarkGreen
+                    Dim SimpleAverage As New SimpleMovingAverage
+                    SimpleAverage.PointsCount = My.Settings.SmoothPoints
+                    CType(CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(SimpleAverage, DevExpress.XtraCharts.Indicator))
+                    SimpleAverage.LineStyle.Thickness = 2
+                    SimpleAverage.Color = Color.DarkGreen
                 Else
-                    Dim Smooth2 As New TriangularMovingAverage
-                    Smooth2.PointsCount = My.Settings.SmoothPoints
-                    CType(CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(Smooth2, DevExpress.XtraCharts.Indicator))
-                    Smooth2.LineStyle.Thickness = 2
-                    Smooth2.Color = Color.DarkGreen
+                    Dim TriangularAverage As New TriangularMovingAverage
+                    TriangularAverage.PointsCount = My.Settings.SmoothPoints
+                    CType(CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(TriangularAverage, DevExpress.XtraCharts.Indicator))
+                    TriangularAverage.LineStyle.Thickness = 2
+                    TriangularAverage.Color = Color.DarkGreen
                 End If
             Else
                 CType(CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).RemoveAt(0)
@@ -425,7 +425,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Function GetSeriesValue(ByVal series As Series, ByVal argument As Double) As Double
-        Dim Slope As Double
+        Dim Fraction As Double
         Dim PointIndex As Integer
 
         For PointIndex = 0 To series.Points.Count - 2
@@ -433,8 +433,8 @@ Partial Public Class MainForm
 
             If series.Points(PointIndex).NumericalArgument < argument Then
                 If series.Points(PointIndex + 1).NumericalArgument > argument Then
-                    Slope = (argument - series.Points(PointIndex).NumericalArgument) / (series.Points(PointIndex + 1).NumericalArgument - series.Points(PointIndex).NumericalArgument)
-                    Return (series.Points(PointIndex + 1).Values(0) - series.Points(PointIndex).Values(0)) * Slope + series.Points(PointIndex).Values(0)
+                    Fraction = (argument - series.Points(PointIndex).NumericalArgument) / (series.Points(PointIndex + 1).NumericalArgument - series.Points(PointIndex).NumericalArgument)
+                    Return (series.Points(PointIndex + 1).Values(0) - series.Points(PointIndex).Values(0)) * Fraction + series.Points(PointIndex).Values(0)
                 End If
             End If
         Next PointIndex

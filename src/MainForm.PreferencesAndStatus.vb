@@ -16,30 +16,30 @@ Partial Public Class MainForm
         Try
 
 
-            Dim myHttpWebRequest As WebRequest = WebRequest.Create("http://www.launchvendor.example/app/download/942830904/mDACS_Release_Notes.txt")
-            myHttpWebRequest.Credentials = CredentialCache.DefaultCredentials
+            Dim Request As WebRequest = WebRequest.Create("http://www.launchvendor.example/app/download/942830904/mDACS_Release_Notes.txt")
+            Request.Credentials = CredentialCache.DefaultCredentials
 
                     
             ' GetResponse runs synchronously on the UI thread, so the form waits until the server
             ' answers or the request times out. A non-success HTTP status makes it throw, which
             ' lands in the Catch below.
-            Dim myHttpWebResponse As HttpWebResponse = myHttpWebRequest.GetResponse()
-            Dim Mystream As Stream = myHttpWebResponse.GetResponseStream()
-            Dim RDR As New StreamReader(Mystream)
-            Dim SR As String = RDR.ReadToEnd()
+            Dim Response As HttpWebResponse = Request.GetResponse()
+            Dim ResponseStream As Stream = Response.GetResponseStream()
+            Dim Reader As New StreamReader(ResponseStream)
+            Dim ReleaseNotes As String = Reader.ReadToEnd()
 
             ' The copy is current when the version string appears anywhere in the release notes
             ' text. The full notes are shown in both outcomes.
-            If SR.Contains(mDACS_Version) Then
-                InfoDialog("Your mDACS Application Software is up to date" + vbCr + "Current Version = mDACS Version v1.55" + vbCr + vbCr + SR)
+            If ReleaseNotes.Contains(mDACS_Version) Then
+                InfoDialog("Your mDACS Application Software is up to date" + vbCr + "Current Version = mDACS Version v1.55" + vbCr + vbCr + ReleaseNotes)
             Else
-                InfoDialog("A New mDACS Application Update is available" + vbCr + "Current Version = mDACS Version v1.55" + vbCr + vbCr + SR + vbCr + vbCr + "Visit www.launchvendor.example to download this new version")
+                InfoDialog("A New mDACS Application Update is available" + vbCr + "Current Version = mDACS Version v1.55" + vbCr + vbCr + ReleaseNotes + vbCr + vbCr + "Visit www.launchvendor.example to download this new version")
             End If
 
 
-            RDR.Close()
-            Mystream.Close()
-            myHttpWebResponse.Close()
+            Reader.Close()
+            ResponseStream.Close()
+            Response.Close()
 
         Catch
             ' Every failure here, whether DNS, connection, HTTP status or read error, produces
@@ -203,7 +203,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub ApTempUpDown_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApogeeTempUpDown.ValueChanged
+    Private Sub ApogeeTempUpDown_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApogeeTempUpDown.ValueChanged
 
         If Not LoadingSettings And SystemRunning Then
 
@@ -245,18 +245,18 @@ Partial Public Class MainForm
 
 #Region "Dialog Box Handlers"
 
-    Public Sub ErrorDialog(ByVal ErrorMsg As String)
+    Public Sub ErrorDialog(ByVal Message As String)
 
         SystemSounds.Beep.Play()
-        MessageBox.Show(ErrorMsg, "mDACS Error Message")
+        MessageBox.Show(Message, "mDACS Error Message")
 
 
     End Sub
 
-    Public Sub InfoDialog(ByVal ErrorMsg As String)
+    Public Sub InfoDialog(ByVal Message As String)
 
         SystemSounds.Asterisk.Play()
-        MessageBox.Show(ErrorMsg, "mDACS System Message")
+        MessageBox.Show(Message, "mDACS System Message")
 
     End Sub
 

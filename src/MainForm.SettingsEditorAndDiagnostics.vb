@@ -238,7 +238,7 @@ Partial Public Class MainForm
     End Sub
 
     ' UI load routine for settings data
-    Private Sub MapSettingsToControls(ByVal Dialog As Boolean)
+    Private Sub MapSettingsToControls(ByVal ShowSuccessMessage As Boolean)
 
         ' Any value outside a control's Minimum/Maximum or item range throws here. Controls
         ' assigned before the failing line keep their new values, and the catch empties
@@ -304,7 +304,7 @@ Partial Public Class MainForm
             EventBox.Checked = SettingsList(15) And 16
 
             ' notify of completion
-            If Dialog Then
+            If ShowSuccessMessage Then
                 InfoDialog("Settings Read from RRC3 Successful")
             End If
 

@@ -7,7 +7,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' A successful load replaces SettingsList entirely with the list read from the .rsf file.
     ''' </summary>
-    Private Sub SetingsButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsButton5.Click
+    Private Sub SettingsButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsButton5.Click
 
         ' Load a mDACS RRC3 Saved Setup File to the Settings Editor
 

@@ -6,14 +6,14 @@ Imports System.Reflection
 
 Public NotInheritable Class SendKeys
 
-    Public Shared Sub Send(keys As String)
-        Dim Pressed As Keys = Windows.Forms.Keys.None
+    Public Shared Sub Send(KeyText As String)
+        Dim Pressed As Keys = Keys.None
         Dim Index As Integer = 0
-        While Index < keys.Length - 1 AndAlso "^+%".Contains(keys(Index))
-            Pressed = Pressed Or If(keys(Index) = "^"c, Windows.Forms.Keys.Control, If(keys(Index) = "+"c, Windows.Forms.Keys.Shift, Windows.Forms.Keys.Alt))
+        While Index < KeyText.Length - 1 AndAlso "^+%".Contains(KeyText(Index))
+            Pressed = Pressed Or If(KeyText(Index) = "^"c, Keys.Control, If(KeyText(Index) = "+"c, Keys.Shift, Keys.Alt))
             Index += 1
         End While
-        Dim Key As String = keys.Substring(Index).Trim("{"c, "}"c)
+        Dim Key As String = KeyText.Substring(Index).Trim("{"c, "}"c)
         Select Case Key
             Case "+" : Pressed = Pressed Or Windows.Forms.Keys.Oemplus
             Case "-" : Pressed = Pressed Or Windows.Forms.Keys.OemMinus

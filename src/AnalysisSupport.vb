@@ -267,7 +267,7 @@ Module AnalysisSupport
             ' Any failure, including an empty pressure list at FlightMillibarList(0), ends here.
             ' The chart then shows only whatever altitude rows were built.
             MainForm.ErrorDialog("Flight Data Read or Conversion Exception" & vbCr & "Unable to graph or process this flight")
-            MainForm.ChartControl2.Series.Add(mDACS.SeriesAlt)
+            MainForm.ChartControl2.Series.Add(SeriesAlt)
             MainForm.ChartControl2.Legend.Visible = False
             MainForm.ChartControl2.Titles(0).Text = "Flight Data"
         End Try
@@ -279,7 +279,7 @@ Module AnalysisSupport
         Dim TempReal As Single
         Dim VelReal As Single
         Dim Time As Single = 0.0
-        Dim i As Integer, TemperatureDataItem As Integer = 0
+        Dim i As Integer
 
         Dim MyRow As System.Data.DataRow
         Dim ApogeeEstimate As Single
@@ -554,10 +554,10 @@ Module AnalysisSupport
         MainForm.PeakLabel.Text = Math.Round(eAP).ToString
         MainForm.VelLabel.Text = Math.Round(vPeak).ToString
         ' PadTime is in seconds and shown in minutes: 330 gives 5.50.
-        MainForm.PadLabel.Text = Format(PadTime / 60, "0.00").ToString
+        MainForm.PadLabel.Text = Format(PadTime / 60, "0.00")
         MainForm.AscentLabel.Text = If(FlightDrogueIndex > 0, (FlightDrogueIndex / 20.0).ToString, "?")
-        MainForm.PUVoltLabel.Text = Format(PowerUpVoltage, "0.00").ToString
-        MainForm.LVoltLabel.Text = Format(FlightVoltageList(0), "0.00").ToString
+        MainForm.PUVoltLabel.Text = Format(PowerUpVoltage, "0.00")
+        MainForm.LVoltLabel.Text = Format(FlightVoltageList(0), "0.00")
 
         If FlightDrogueIndex > 0 And FlightMainIndex > 0 Then
             ' Drop between the events over elapsed seconds: 5000 - 700 ft over (2000 - 400) / 20 =
@@ -575,9 +575,9 @@ Module AnalysisSupport
         End If
 
         If My.Settings.Fahrenheit = True Then
-            MainForm.PUTempLabel.Text = Format(((PowerUpTemp * 9) / 5) + 32, "0.0").ToString
-            MainForm.LTempLabel.Text = Format(((FlightTemperatureList(0) * 9) / 5) + 32, "0.0").ToString
-            MainForm.LoTempLabel.Text = Format(((tLow * 9) / 5) + 32, "0.0").ToString
+            MainForm.PUTempLabel.Text = Format(((PowerUpTemp * 9) / 5) + 32, "0.0")
+            MainForm.LTempLabel.Text = Format(((FlightTemperatureList(0) * 9) / 5) + 32, "0.0")
+            MainForm.LoTempLabel.Text = Format(((tLow * 9) / 5) + 32, "0.0")
         Else
             MainForm.PUTempLabel.Text = PowerUpTemp.ToString
             MainForm.LTempLabel.Text = FlightTemperatureList(0).ToString

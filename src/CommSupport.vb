@@ -399,7 +399,7 @@ Module CommSupport
         ' Two bytes go out low byte first, e.g. 1000 is sent as 232 then 3. Bytes 2 and 3 of the
         ' buffer are not sent.
         TxBuffer(0) = TxData And 255
-        TxBuffer((1)) = (TxData And 65280) >> 8
+        TxBuffer(1) = (TxData And 65280) >> 8
 
         CommPort.Write(TxBuffer, 0, 2)
 
@@ -426,10 +426,10 @@ Module CommSupport
 
         ' Zeroed first, so a short read leaves zeros rather than bytes from the previous reply.
         RxIndex = 0
-        RxBuffer((0)) = 0
-        RxBuffer((1)) = 0
-        RxBuffer((2)) = 0
-        RxBuffer((3)) = 0
+        RxBuffer(0) = 0
+        RxBuffer(1) = 0
+        RxBuffer(2) = 0
+        RxBuffer(3) = 0
 
         ' 200 polls with a 1 ms sleep each, so the wait for four bytes lasts at least 200 ms.
         Timeout = 200

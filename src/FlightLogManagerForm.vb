@@ -40,7 +40,7 @@ Public Class FlightLogManagerForm
             'Flight Performance
             If My.Settings.Feet Then
                 'ft
-                LogData2.Text = Math.Round(CommSupport.FlightLogData(1) * 65536 + CommSupport.FlightLogData(0)).ToString()
+                LogData2.Text = (CommSupport.FlightLogData(1) * 65536 + CommSupport.FlightLogData(0)).ToString()
             Else
                 'm
                 LogData2.Text = Math.Round((CommSupport.FlightLogData(1) * 65536 + CommSupport.FlightLogData(0)) / 3.28084).ToString()
@@ -56,10 +56,10 @@ Public Class FlightLogManagerForm
                 LogData3.Text = Math.Round(CommSupport.FlightLogData(2) * 0.681818181818182).ToString()
             End If
             ' This is divided by 60 for the minutes named on the label, so 90 gives 1.50.
-            LogData6.Text = Format(CommSupport.FlightLogData(3) / 60, "0.00").ToString()
+            LogData6.Text = Format(CommSupport.FlightLogData(3) / 60, "0.00")
             ' Raw values are divided by 20 here and on the next line, so 150 gives 7.50.
-            LogData7.Text = Format(CommSupport.FlightLogData(4) / 20, "0.00").ToString()
-            LogData8.Text = Format(CommSupport.FlightLogData(5) / 20, "0.00").ToString()
+            LogData7.Text = Format(CommSupport.FlightLogData(4) / 20, "0.00")
+            LogData8.Text = Format(CommSupport.FlightLogData(5) / 20, "0.00")
 
             ' Chute descent rates use the same unit choice and factors as peak velocity.
             If My.Settings.FPS Then
@@ -77,19 +77,19 @@ Public Class FlightLogManagerForm
             If My.Settings.Fahrenheit Then
                 ' Temperatures arrive in tenths of a degree Celsius, so 215 gives 21.5 C, shown
                 ' here as 70.7 F.
-                LogData9.Text = Format(CommSupport.FlightLogData(8) / 10 * 9 / 5 + 32, "0.0").ToString()
-                LogData10.Text = Format(CommSupport.FlightLogData(9) / 10 * 9 / 5 + 32, "0.0").ToString()
-                LogData11.Text = Format(CommSupport.FlightLogData(10) / 10 * 9 / 5 + 32, "0.0").ToString()
+                LogData9.Text = Format(CommSupport.FlightLogData(8) / 10 * 9 / 5 + 32, "0.0")
+                LogData10.Text = Format(CommSupport.FlightLogData(9) / 10 * 9 / 5 + 32, "0.0")
+                LogData11.Text = Format(CommSupport.FlightLogData(10) / 10 * 9 / 5 + 32, "0.0")
             Else
-                LogData9.Text = Format(CommSupport.FlightLogData(8) / 10, "0.00").ToString()
-                LogData10.Text = Format(CommSupport.FlightLogData(9) / 10, "0.00").ToString()
-                LogData11.Text = Format(CommSupport.FlightLogData(10) / 10, "0.00").ToString()
+                LogData9.Text = Format(CommSupport.FlightLogData(8) / 10, "0.00")
+                LogData10.Text = Format(CommSupport.FlightLogData(9) / 10, "0.00")
+                LogData11.Text = Format(CommSupport.FlightLogData(10) / 10, "0.00")
 
             End If
             'Flight #
             LogData12.Text = CommSupport.FlightLogData(11).ToString()
             'Flight Minutes
-            LogData13.Text = Format(CommSupport.FlightLogData(12) / 10, "0.0").ToString()
+            LogData13.Text = Format(CommSupport.FlightLogData(12) / 10, "0.0")
             'Flight Total Ascent Elevation
             If My.Settings.Feet Then
                 'ft

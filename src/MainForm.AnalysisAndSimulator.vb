@@ -56,7 +56,6 @@ Partial Public Class MainForm
                     Dim BinaryRead As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
                     ' Only the types of a flight record are built from the file.
                     BinaryRead.Binder = New FlightRecordBinder()
-                    Record = New FlightRecord
                     Record = CType(BinaryRead.Deserialize(InputStream), FlightRecord)
                 End Using
 
@@ -126,8 +125,8 @@ Partial Public Class MainForm
                 ElapsedTime = 0
                 For PointIndex = 0 To ChartControl2.Series("Altitude").Points.Count - 1
                     'create line for each altitude data point
-                    LineItem = Format(ElapsedTime, "0.00").ToString & "," & ChartControl2.Series("Altitude").Points(PointIndex).Values(0).ToString
-                    LineItem &= "," & Format(FlightMillibarList(PointIndex), "0.00").ToString
+                    LineItem = Format(ElapsedTime, "0.00") & "," & ChartControl2.Series("Altitude").Points(PointIndex).Values(0).ToString
+                    LineItem &= "," & Format(FlightMillibarList(PointIndex), "0.00")
                     If VelCheckBox.Checked Then LineItem &= "," & ChartControl2.Series("Velocity").Points(PointIndex).Values(0).ToString
                     If TempCheckBox.Checked Then
                         LineItem &= ","
@@ -220,9 +219,9 @@ Partial Public Class MainForm
         For PointIndex = 0 To ChartControl2.Series("Altitude").Points.Count - 1
             'create line for each altitude data point
             Dim RowString(2) As String
-            RowString(0) = Format(ElapsedTime, "0.00").ToString
+            RowString(0) = Format(ElapsedTime, "0.00")
             RowString(1) = ChartControl2.Series("Altitude").Points(PointIndex).Values(0).ToString
-            RowString(2) = Format(FlightMillibarList(PointIndex), "0.00").ToString
+            RowString(2) = Format(FlightMillibarList(PointIndex), "0.00")
             If VelCheckBox.Checked Then
                 Array.Resize(RowString, RowString.Length + 1)
                 RowString(RowString.Length - 1) = ChartControl2.Series("Velocity").Points(PointIndex).Values(0).ToString
@@ -289,7 +288,6 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub EventCheckBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EventCheckBox.Click
-        Dim MainDiagram As DevExpress.XtraCharts.SwiftPlotDiagram = CType(ChartControl2.Diagram, DevExpress.XtraCharts.SwiftPlotDiagram)
 
         If EventCheckBox.Checked Then
             If tDROGUE > 0 Then
@@ -323,7 +321,7 @@ Partial Public Class MainForm
             If VelSmoothCheckBox.Checked Then
                 VelSmoothCheckBox.Checked = False
                 Dim VelocitySeries As Series = ChartControl2.Series("Velocity")
-                CType(CType(VelocitySeries.View, SwiftPlotSeriesView).Indicators, IndicatorCollection).RemoveAt(0)
+                CType(VelocitySeries.View, SwiftPlotSeriesView).Indicators.RemoveAt(0)
             End If
             VelSmoothCheckBox.Enabled = False
 
@@ -338,18 +336,18 @@ Partial Public Class MainForm
             If My.Settings.SMA Then
                 Dim SimpleAverage As New SimpleMovingAverage
                 SimpleAverage.PointsCount = My.Settings.SmoothPoints
-                CType(CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(SimpleAverage, DevExpress.XtraCharts.Indicator))
+                CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators.Add(SimpleAverage)
                 SimpleAverage.LineStyle.Thickness = 2
                 SimpleAverage.Color = Color.DarkBlue
             Else
                 Dim TriangularAverage As New TriangularMovingAverage
                 TriangularAverage.PointsCount = My.Settings.SmoothPoints
-                CType(CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(TriangularAverage, DevExpress.XtraCharts.Indicator))
+                CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators.Add(TriangularAverage)
                 TriangularAverage.LineStyle.Thickness = 2
                 TriangularAverage.Color = Color.DarkBlue
             End If
         Else
-            CType(CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).RemoveAt(0)
+            CType(ChartControl2.Series("Altitude").View, SwiftPlotSeriesView).Indicators.RemoveAt(0)
         End If
     End Sub
 
@@ -359,18 +357,18 @@ Partial Public Class MainForm
                 If My.Settings.SMA Then
                     Dim SimpleAverage As New SimpleMovingAverage
                     SimpleAverage.PointsCount = My.Settings.SmoothPoints
-                    CType(CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(SimpleAverage, DevExpress.XtraCharts.Indicator))
+                    CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators.Add(SimpleAverage)
                     SimpleAverage.LineStyle.Thickness = 2
                     SimpleAverage.Color = Color.DarkGreen
                 Else
                     Dim TriangularAverage As New TriangularMovingAverage
                     TriangularAverage.PointsCount = My.Settings.SmoothPoints
-                    CType(CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).Add(CType(TriangularAverage, DevExpress.XtraCharts.Indicator))
+                    CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators.Add(TriangularAverage)
                     TriangularAverage.LineStyle.Thickness = 2
                     TriangularAverage.Color = Color.DarkGreen
                 End If
             Else
-                CType(CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators, IndicatorCollection).RemoveAt(0)
+                CType(ChartControl2.Series("Velocity").View, SwiftPlotSeriesView).Indicators.RemoveAt(0)
             End If
         Catch
         End Try
@@ -404,7 +402,7 @@ Partial Public Class MainForm
             VoltCV.Text = Nothing
             CursorLine.Visible = False
         Else
-            UpdateCursorLine(CType(CType(ChartControl2.Diagram, DevExpress.XtraCharts.SwiftPlotDiagram).AxisX, DevExpress.XtraCharts.Axis2D).ConstantLines(0), DiagramPos.NumericalArgument)
+            UpdateCursorLine(MainDiagram.AxisX.ConstantLines(0), DiagramPos.NumericalArgument)
 
             CursorLine.Visible = True
             AltCV.Text = Format(GetSeriesValue(ChartControl2.Series("Altitude"), DiagramPos.NumericalArgument), "0.0")
@@ -421,7 +419,7 @@ Partial Public Class MainForm
         newValue = Math.Truncate(value * 10)
         If (value * 10 - (newValue)) >= 0.5 Then newValue += 0.5
         constantLine.AxisValue = newValue / 10
-        constantLine.Title.Text = Format((newValue / 10), "00.00").ToString
+        constantLine.Title.Text = Format((newValue / 10), "00.00")
     End Sub
 
     Private Function GetSeriesValue(ByVal series As Series, ByVal argument As Double) As Double

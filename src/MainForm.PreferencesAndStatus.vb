@@ -31,9 +31,9 @@ Partial Public Class MainForm
             ' The copy is current when the version string appears anywhere in the release notes
             ' text. The full notes are shown in both outcomes.
             If ReleaseNotes.Contains(mDACS_Version) Then
-                InfoDialog("Your mDACS Application Software is up to date" + vbCr + "Current Version = mDACS Version v1.55" + vbCr + vbCr + ReleaseNotes)
+                InfoDialog("Your mDACS Application Software is up to date" + vbCr + "Current Version = " + mDACS_Version + vbCr + vbCr + ReleaseNotes)
             Else
-                InfoDialog("A New mDACS Application Update is available" + vbCr + "Current Version = mDACS Version v1.55" + vbCr + vbCr + ReleaseNotes + vbCr + vbCr + "Visit www.launchvendor.example to download this new version")
+                InfoDialog("A New mDACS Application Update is available" + vbCr + "Current Version = " + mDACS_Version + vbCr + vbCr + ReleaseNotes + vbCr + vbCr + "Visit www.launchvendor.example to download this new version")
             End If
 
 
@@ -361,7 +361,7 @@ Partial Public Class MainForm
         SpaceLabel.Caption = " "
         StatusBar.AddItem(SpaceLabel)
 
-        VersionLabel.Caption = " mDACS v1.55 "
+        VersionLabel.Caption = " mDACS " + mDACS_Revision + " "
         VersionLabel.Border = BorderStyles.HotFlat
         StatusBar.AddItem(VersionLabel)
 

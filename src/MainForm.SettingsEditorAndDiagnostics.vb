@@ -174,9 +174,6 @@ Partial Public Class MainForm
 
     Private Sub OCSControlsEnable()
 
-        ' This exists only to satisfy the event handler signature called below.
-        Dim e As New EventArgs
-
 
         ' Indices 0 and 1 have no trigger or output operation. The direct call to the ValueChanged
         ' handler refreshes the OutOps text, since enabling a control does not raise that event.
@@ -187,7 +184,7 @@ Partial Public Class MainForm
             OCVAdjust.Enabled = True
             OutOpsLabel.Enabled = True
             OutOps.Enabled = True
-            OCVAdjust_ValueChanged(Me, e)
+            OCVAdjust_ValueChanged(Me, EventArgs.Empty)
 
         Else
             TrigLabel.Enabled = False
@@ -633,21 +630,21 @@ Partial Public Class MainForm
 
         ' Update voltage status
         CType(CType(VoltGauge.BackgroundLayers(0), ArcScaleBackgroundLayer).ArcScale, IScale).Value = DiagVoltageData(2)
-        BattLabel.Text = Format(DiagVoltageData(2), "0.00").ToString
+        BattLabel.Text = Format(DiagVoltageData(2), "0.00")
 
         ' Update baro reading
         MillLabel.Text = CStr(DiagBaroData / 10)
         CType(CType(BaroGauge.BackgroundLayers(0), ArcScaleBackgroundLayer).ArcScale, IScale).Value = CSng(DiagBaroData / 10)
-        PSIGauge.Text = Format(((DiagBaroData / 10) * 0.0145037738), "0.000").ToString
+        PSIGauge.Text = Format(((DiagBaroData / 10) * 0.0145037738), "0.000")
 
         ' update temp reading
         CType(CType(TempGauge.BackgroundLayers(0), LinearScaleBackgroundLayer).LinearScale, IScale).Value = CSng(DiagTempData / 10)
 
         ' check to see if we want C or F displays only
         If My.Settings.Celsius Then
-            CurrTempLabel.Text = Format((DiagTempData / 10), "0.00").ToString & " C"
+            CurrTempLabel.Text = Format((DiagTempData / 10), "0.00") & " C"
         Else
-            CurrTempLabel.Text = Format(((DiagTempData / 10) * 9 / 5 + 32), "0.00").ToString & " F"
+            CurrTempLabel.Text = Format(((DiagTempData / 10) * 9 / 5 + 32), "0.00") & " F"
         End If
 
         ' Update user input

@@ -262,7 +262,6 @@ Module SimSupport
         Const ITER As Double = 0.05
         Dim Sim_Time As Single
         Dim Sim_Velocity As Single
-        Dim ApogeeAltitude As Single
 
         newTable = New DataTable("Table2")
 
@@ -296,9 +295,6 @@ Module SimSupport
             SimDataElevationList.Add(Sim_Altitude)
 
         Next
-
-        'calculate the apogee
-        ApogeeAltitude = CSng(((My.Forms.MainForm.VelocityTrackBar.Value * My.Forms.MainForm.VelocityTrackBar.Value) / 64.4) + Sim_Altitude)
 
         'data array
         While Sim_Velocity > 0
@@ -390,8 +386,8 @@ Module SimSupport
                 Elevation = Main.ElevationTrackBar.Value
                 ' Reading the last sample ends the simulated flight. The link status and comm mode
                 ' are reset, and the index returns to 0 so the next launch replays from the start.
-                mDACS.CommSupport.ConnectStatus = mDACS.CommSupport.ConnectStatii.None
-                mDACS.CommSupport.CommMode = mDACS.CommSupport.CommModes.Initialized
+                ConnectStatus = ConnectStatii.None
+                CommMode = CommModes.Initialized
                 SimDataIndex = 0
 
             End If
@@ -413,11 +409,11 @@ Module SimSupport
             ' 0.0065 K/m, 0.3048 to convert feet to metres, and 33.8639 to convert inHg to hPa. At
             ' elevation 0 this gives about 1013.24 hPa, which is returned as 10132 in tenths of
             ' hPa.
-            Return CInt(Int(Math.Round(Pressure * 10)))
+            Return CInt(Math.Round(Pressure * 10))
         Else
             ' Below 300 hPa the value is in hundredths of hPa and negated, so the sign shows the
             ' scale. For example, 250.5 hPa returns -25050.
-            Return CInt(Int(Math.Round(Pressure * -100)))
+            Return CInt(Math.Round(Pressure * -100))
         End If
 
     End Function

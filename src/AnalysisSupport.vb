@@ -2,9 +2,6 @@ Module AnalysisSupport
 
     <Serializable()>
     Public Class FlightRecord
-        ''' <summary>
-        ''' Int16 holds -32768 to 32767, which covers every item range ProcessUploadList decodes.
-        ''' </summary>
         Public FlightData As System.Collections.Generic.List(Of Int16)
         Public Notes As String
     End Class

@@ -75,9 +75,6 @@ Module CommSupport
     Public SettingsList As New List(Of Integer)
     Public DataUploadList As New List(Of Short)
 
-    ''' <summary>
-    ''' Nothing on a Byte is 0, so this stays 0 until a byte above 128 arrives during a connect.
-    ''' </summary>
     Public FirmwareVersion As Byte = Nothing
     Public DiagVoltageData(3) As Single
     Public DiagUserData As Integer
@@ -164,8 +161,6 @@ Module CommSupport
             With CommThread
                 .Name = "RRC3_Comm"
                 .Priority = ThreadPriority.AboveNormal
-                ' A background thread does not keep the process alive, even while blocked in
-                ' WaitOne.
                 .IsBackground = True
                 .Start()
             End With

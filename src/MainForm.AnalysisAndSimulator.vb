@@ -4,11 +4,6 @@ Imports DevExpress.XtraCharts
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region "   Properties"
-
-#End Region
-
-
 #Region "   Event Handlers"
 
     Private Sub AnalyzeButton4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnalyzeButton4.Click

@@ -1,8 +1,6 @@
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     ''' <summary>
     ''' Field initializers run before the constructor body, so these items already exist when
     ''' InitializeComponent uses them.
@@ -18,6 +16,7 @@ Partial Public Class MainForm
     Private VersionLabel As New DevExpress.XtraBars.BarButtonItem
     Private StatusLabel4 As New DevExpress.XtraBars.BarButtonItem
     Private FirmwareStatusLabel As New DevExpress.XtraBars.BarButtonItem
+    ' These ConstantLines are used for the cursor box and settings marker bars on the graph
     Public CursorLine As New DevExpress.XtraCharts.ConstantLine("Cursor")
     Public DrogueLine As New DevExpress.XtraCharts.ConstantLine("Drogue")
     Public MainLine As New DevExpress.XtraCharts.ConstantLine("Main")
@@ -31,14 +30,10 @@ Partial Public Class MainForm
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            ' When disposing is False the call comes from the finalizer, so managed components
-            ' must not be touched; components is Nothing if the designer added none.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
         Finally
-            ' Base disposal sits in Finally so the form's own resources are still released if
-            ' disposing the components throws.
             MyBase.Dispose(disposing)
         End Try
     End Sub

@@ -3,9 +3,6 @@ Partial Public Class MainForm
 
     Private WithEvents DigitalBackgroundLayerComponent7 As DevExpress.XtraGauges.Win.Gauges.Digital.DigitalBackgroundLayerComponent
 
-    ''' <summary>
-    ''' The two fetch buttons below act only while CommMode is HostMode.
-    ''' </summary>
     Private Sub AnalyzeButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnalyzeButton1.Click
 
 

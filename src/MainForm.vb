@@ -79,48 +79,18 @@ Partial Public Class MainForm
 
 #Region " Private Member Variables "
 
-    ''' <summary>
-    ''' Shared, so one flag is common to every MainForm instance and other classes can read it
-    ''' without a form reference. It starts False.
-    ''' </summary>
     Public Shared SystemRunning As Boolean
 
     ' Revision information:
     Public Const mDACS_Revision As String = "v1.55"
-    ''' <summary>
-    ''' Both are compile-time constants, and the version string is built from the revision, so
-    ''' changing mDACS_Revision alone updates both. For example, revision "v1.55" yields "mDACS
-    ''' Version v1.55". Other assemblies that use these constants keep the value they were compiled
-    ''' with until they are rebuilt.
-    ''' </summary>
     Public Const mDACS_Version As String = "mDACS Version " & mDACS_Revision
 
-    ''' <summary>
-    ''' Starts False. As a public field, any caller can change it and the form gets no notification
-    ''' of the change.
-    ''' </summary>
     Public NoteUpdates As Boolean                           ' Controls personal notes updates
 
-    ''' <summary>
-    ''' Starts False, as every Boolean field here does until it is assigned.
-    ''' </summary>
     Private LoadingSettings As Boolean
-    ''' <summary>
-    ''' Setting this only records that a redraw is wanted; the declaration itself triggers nothing.
-    ''' </summary>
     Private GraphUpdateReqd As Boolean                      ' Flag used to determine if the graph needs to be redrawn
-    ''' <summary>
-    ''' Holds a single message. A newer message written before the GUI reads the previous one
-    ''' replaces it.
-    ''' </summary>
     Private CommThreadMessage As String                     ' Variable used to communicate CommThread events to the main GUI
-    ''' <summary>
-    ''' Starts at zero. With the default Visual Basic overflow checking, an Integer counter throws
-    ''' OverflowException if it passes 2,147,483,647.
-    ''' </summary>
     Private DiagLoopCounter As Integer
-
-    ' These ConstantLines are used for the cursor box and settings marker bars on the graph
 
 #End Region
 

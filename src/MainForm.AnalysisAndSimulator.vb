@@ -93,7 +93,7 @@ Partial Public Class MainForm
     End Class
 
     Private Sub AnalyzeButton6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnalyzeButton6.Click
-        Dim CSVWrite As IO.StreamWriter
+        Dim CSVWrite As IO.StreamWriter = Nothing
         Dim LineItem As String
         Dim ElapsedTime As Single
         Dim PointIndex As Integer
@@ -152,8 +152,6 @@ Partial Public Class MainForm
                     CSVWrite.WriteLine(LineItem)
                     ElapsedTime += 0.05
                 Next PointIndex
-
-                CSVWrite.Close()
             Catch ex As Exception
                 ErrorDialog(ex.ToString)
             Finally

@@ -43,11 +43,10 @@ Module SimSupport
 
         'remove any existing controls
         If My.Forms.MainForm.SimulatorGraphPanel.HasChildren = True Then
-            ' Clear does not dispose, so each chart taken off the panel is disposed first.
+            ' Disposing each chart also takes it off the panel.
             For Each OldChart As Control In My.Forms.MainForm.SimulatorGraphPanel.Controls.Cast(Of Control).ToArray()
                 OldChart.Dispose()
             Next
-            My.Forms.MainForm.SimulatorGraphPanel.Controls.Clear()
         End If
 
         'create and and customize the device system data chart control
